@@ -334,8 +334,8 @@ ErrorHandler:
         PictureBox8.Visible = False
         PictureBox8.SizeMode = PictureBoxSizeMode.AutoSize
         ' Image.FromFile keeps the file open while the image is in use. A missing file raises an
-        ' error to the caller.
-        PictureBox8.Image = System.Drawing.Image.FromFile(S)
+        ' error to the caller. The file is opened natively, so "\" becomes the platform's separator.
+        PictureBox8.Image = System.Drawing.Image.FromFile(S.Replace("\", IO.Path.DirectorySeparatorChar))
         PictureBox8.Visible = True
     End Sub
 

@@ -13,10 +13,10 @@ Partial Public Class Form2
         If OpenTutti = False Then
             FileName = Me.OpenFileDialog1.FileName
             FileName22 = Len(FileName)
-            ' Cut the path at the last backslash so that procs is looked for beside the chosen
-            ' file. A path without a backslash is left unchanged.
+            ' Cut the path at the last separator ("\" or "/") so that procs is looked for beside
+            ' the chosen file. A path without a separator is left unchanged.
             Do While FileName22 >= 1
-                If Mid(FileName, FileName22, 1) = "\" Then
+                If Mid(FileName, FileName22, 1) = "\" Or Mid(FileName, FileName22, 1) = "/" Then
                     FileName = Mid(FileName, 1, FileName22 - 1)
                     Exit Do
                 Else
@@ -104,7 +104,7 @@ Partial Public Class Form2
 chr:        NameFile = NameFile + 1
             If NameFile = 5 Then GoTo fim:
             For I = Len(Pasta) To 1 Step -1
-                If Mid(Pasta, I, 1) = "\" Then
+                If Mid(Pasta, I, 1) = "\" Or Mid(Pasta, I, 1) = "/" Then
                     Pasta = Mid(Pasta, 1, I - 1)
                     Exit For
                 End If
@@ -245,12 +245,12 @@ fim1:
     End Sub
 
     ''' <summary>
-    ''' Returns the text after the last backslash.
+    ''' Returns the text after the last separator, "\" or "/".
     ''' </summary>
     Function LastName(ByRef S As String) As String
         Dim CT As Short
         For CT = Len(S) To 1 Step -1
-            If Mid(S, CT, 1) = "\" Then
+            If Mid(S, CT, 1) = "\" Or Mid(S, CT, 1) = "/" Then
                 LastName = Mid(S, CT + 1, Len(S) - CT)
                 Exit For
             End If

@@ -736,10 +736,10 @@ Module Module1
 
 	Public Function RemoveLast(ByRef S As String) As String
 		Dim I As Short
-		' Returns the text before the last backslash, e.g. "C:\a\b.emf" gives "C:\a"; with no
-		' backslash the result is Nothing.
+		' Returns the text before the last separator, "\" or "/", e.g. "C:\a\b.emf" gives "C:\a";
+		' with no separator the result is Nothing.
 		For I = Len(S) To 1 Step -1
-			If Mid(S, I, 1) = "\" Then
+			If Mid(S, I, 1) = "\" Or Mid(S, I, 1) = "/" Then
 				RemoveLast = Mid(S, 1, I - 1)
 				Exit For
 			End If
