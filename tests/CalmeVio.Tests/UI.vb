@@ -1,0 +1,81 @@
+Imports System.Collections.Concurrent
+Imports System.Threading
+
+''' <summary>
+''' Runs test code on one thread, where the program's default forms live, and answers the modal
+''' boxes that the code opens: a timer on that thread hands each new modal form to the next queued
+''' reply, or closes it with No when none is queued.
+''' </summary>
+Module UI
+    Private ReadOnly Jobs As New BlockingCollection(Of Action)
+    Private Worker As Thread
+    Private WithEvents Clock As System.Windows.Forms.Timer
+    Public ReadOnly Replies As New Queue(Of Action(Of Form))
+    Public ReadOnly Captions As New List(Of String)
+
+    Public Sub Run(ByVal Job As Action)
+        If Worker Is Nothing Then
+            Worker = New Thread(Sub()
+                                    For Each J As Action In Jobs.GetConsumingEnumerable()
+                                        J()
+                                    Next
+                                End Sub)
+            Worker.SetApartmentState(ApartmentState.STA)
+            Worker.IsBackground = True
+            Worker.Start()
+        End If
+        Dim Failure As Exception = Nothing
+        Dim Done As New ManualResetEventSlim()
+        Jobs.Add(Sub()
+                     Try
+                         Start()
+                         Captions.Clear()
+                         Replies.Clear()
+                         Job()
+                     Catch Ex As Exception
+                         Failure = Ex
+                     End Try
+                     Done.Set()
+                 End Sub)
+        Done.Wait()
+        If Failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(Failure).Throw()
+    End Sub
+
+    Private Sub Start()
+        If Clock Is Nothing Then
+            Clock = New System.Windows.Forms.Timer() With {.Interval = 50, .Enabled = True}
+            ' The program opens its example on start, as a user sees it.
+            CalmeVio.My.MyProject.Forms.Form1.Show()
+            Application.DoEvents()
+        End If
+    End Sub
+
+    Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
+        For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If F.Modal AndAlso F.Visible AndAlso F.Tag Is Nothing Then
+                F.Tag = "answered"
+                Captions.Add(F.Text)
+                If Replies.Count > 0 Then
+                    Replies.Dequeue()(F)
+                Else
+                    F.DialogResult = DialogResult.No
+                End If
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Lets queued events (timers, paints) run on the form thread.</summary>
+    Public Sub Pump(Optional ByVal Milliseconds As Integer = 200)
+        Dim Until As Date = Now.AddMilliseconds(Milliseconds)
+        Do While Now < Until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>Raises a file dialog's FileOk for FileName, as its OK button does.</summary>
+    Public Sub FileOk(ByVal Dialog As FileDialog, ByVal FileName As String)
+        Dialog.FileName = FileName
+        GetType(FileDialog).GetMethod("OnFileOk", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog, New Object() {New ComponentModel.CancelEventArgs()})
+    End Sub
+End Module
