@@ -74,7 +74,8 @@ Partial Public Class Form1
         For I = 1 To NH
             S = LineInput(1)
             IndexS = InStr(S, "#")
-            S = Mid(S, 1, IndexS - 1)
+            ' The space written before "#" is not part of the name.
+            S = Trim(Mid(S, 1, IndexS - 1))
             NameH(I) = S
             Label2_1(I).Text = NameH(I) & " :"
             Label3(I).Text = "For " & NameH(I) & ":"
