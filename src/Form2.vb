@@ -898,7 +898,7 @@ Partial Public Class Form2
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(75, 20)
         Me.TextBox1.TabIndex = 25
-        Me.TextBox1.Text = "1"
+        Me.TextBox1.Text = "0.8"
         '
         'Button1
         '
