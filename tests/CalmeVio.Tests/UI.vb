@@ -12,6 +12,9 @@ Module UI
     Private WithEvents Clock As System.Windows.Forms.Timer
     Public ReadOnly Replies As New Queue(Of Action(Of Form))
     Public ReadOnly Captions As New List(Of String)
+    ' What the start left: the lines, the envelope's maxima, the drawing and the boxes shown.
+    Public StartLines() As CalmeVio.Module1.Linha, StartPeaks() As CalmeVio.Module1.PeakMaximum
+    Public StartPicture As Bitmap, StartCaptions() As String
 
     Public Sub Run(ByVal Job As Action)
         If Worker Is Nothing Then
@@ -46,7 +49,11 @@ Module UI
             Clock = New System.Windows.Forms.Timer() With {.Interval = 50, .Enabled = True}
             ' The program opens its example on start, as a user sees it.
             CalmeVio.My.MyProject.Forms.Form1.Show()
-            Application.DoEvents()
+            Pump(500)
+            StartLines = CalmeVio.Module1.LGeral.Take(CalmeVio.Module1.NLinTot + 1).ToArray()
+            StartPeaks = CalmeVio.Module1.PeakSim.Take(CalmeVio.Module1.Nmax + 1).ToArray()
+            StartPicture = New Bitmap(CalmeVio.Module1.Pic1)
+            StartCaptions = Captions.ToArray()
         End If
     End Sub
 
@@ -77,5 +84,18 @@ Module UI
     Public Sub FileOk(ByVal Dialog As FileDialog, ByVal FileName As String)
         Dialog.FileName = FileName
         GetType(FileDialog).GetMethod("OnFileOk", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog, New Object() {New ComponentModel.CancelEventArgs()})
+    End Sub
+End Module
+
+Module Raise
+    ''' <summary>Raises a control's event through its protected On... method, as Windows does.</summary>
+    Public Sub Fire(ByVal Target As Object, ByVal Method As String, ByVal Args As EventArgs)
+        Target.GetType().GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public).Invoke(Target, New Object() {Args})
+    End Sub
+
+    ''' <summary>Types Text into a box and presses Enter.</summary>
+    Public Sub Enter(ByVal Box As TextBox, ByVal Text As String)
+        Box.Text = Text
+        Fire(Box, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
     End Sub
 End Module

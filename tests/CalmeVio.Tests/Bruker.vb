@@ -1,0 +1,37 @@
+''' <summary>
+''' Writes a small Bruker data set for the tests: acqus, procs and a 1r of 2048 Int32 points over
+''' 4000 Hz at 400.13 MHz, with a TMS-like singlet 3 Hz above 0 Hz and a doublet (J 7 Hz) at
+''' 800 Hz, on a flat baseline.
+''' </summary>
+Module Bruker
+    Public Const Points As Integer = 2048, SWh As Double = 4000, O1 As Double = 1600, SFO1 As Double = 400.13
+
+    Public Function Hz(ByVal Point As Integer) As Double
+        Return O1 + SWh / 2 - (Point - 1) * SWh / (Points - 1)
+    End Function
+
+    Public Function Intensity(ByVal Point As Integer) As Integer
+        Dim Peak = Function(Centre As Double, Height As Double) Height / (1 + ((Hz(Point) - Centre) / 1.5) ^ 2)
+        Return CInt(1000 + Peak(3, 500000) + Peak(796.5, 1000000) + Peak(803.5, 1000000))
+    End Function
+
+    ''' <summary>Writes the set under Folder (acqus two levels above 1r, as Bruker does) and returns the 1r path.</summary>
+    Public Function Make(ByVal Folder As String, ByVal BigEndian As Boolean, Optional ByVal Nucleus As String = "<1H>", Optional ByVal WithAcqus As Boolean = True) As String
+        Dim PData As String = IO.Path.Combine(Folder, "sample", "1", "pdata", "1")
+        If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
+        IO.Directory.CreateDirectory(PData)
+        If WithAcqus Then
+            IO.File.WriteAllText(IO.Path.Combine(Folder, "sample", "1", "acqus"), "##TITLE= test" & vbLf & "##$NUC1= " & Nucleus & vbLf &
+                                 "##$O1= 1600" & vbLf & "##$SFO1= 400.13" & vbLf & "##$SW_h= 4000" & vbLf & "##$TD= 4096" & vbLf)
+        End If
+        IO.File.WriteAllText(IO.Path.Combine(PData, "procs"), "##$BYTORDP= " & If(BigEndian, "1", "0") & vbLf & "##$SF= 400.13" & vbLf)
+        Dim Data As New List(Of Byte)
+        For I As Integer = 1 To Points
+            Dim Bytes() As Byte = BitConverter.GetBytes(Intensity(I))
+            If BigEndian Then Array.Reverse(Bytes)
+            Data.AddRange(Bytes)
+        Next
+        IO.File.WriteAllBytes(IO.Path.Combine(PData, "1r"), Data.ToArray())
+        Return IO.Path.Combine(PData, "1r")
+    End Function
+End Module
