@@ -1,5 +1,6 @@
 Imports CalmeVio
 
+<Collection("Forms")>
 Public Class EntryBoxTests
     <Fact>
     Public Sub ÉVálido_AcceptsDigitsAndOneSeparatorOfEitherKind()

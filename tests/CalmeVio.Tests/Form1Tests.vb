@@ -1,5 +1,6 @@
 Imports CalmeVio
 
+<Collection("Forms")>
 Public Class Form1Tests
     Private ReadOnly Property F As Form1
         Get

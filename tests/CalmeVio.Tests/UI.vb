@@ -12,6 +12,8 @@ Module UI
     Private WithEvents Clock As System.Windows.Forms.Timer
     Public ReadOnly Replies As New Queue(Of Action(Of Form))
     Public ReadOnly Captions As New List(Of String)
+    Private ReplyFailure As Exception
+    Private ReadOnly Answered As New HashSet(Of Form)
     ' What the start left: the lines, the envelope's maxima, the drawing and the boxes shown.
     Public StartLines() As CalmeVio.Module1.Linha, StartPeaks() As CalmeVio.Module1.PeakMaximum
     Public StartPicture As Bitmap, StartCaptions() As String
@@ -34,7 +36,9 @@ Module UI
                          Start()
                          Captions.Clear()
                          Replies.Clear()
+                         ReplyFailure = Nothing
                          Job()
+                         If ReplyFailure IsNot Nothing Then Failure = ReplyFailure
                      Catch Ex As Exception
                          Failure = Ex
                      End Try
@@ -58,12 +62,18 @@ Module UI
     End Sub
 
     Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
+        Answered.RemoveWhere(Function(F) Not F.Visible)
         For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If F.Modal AndAlso F.Visible AndAlso F.Tag Is Nothing Then
-                F.Tag = "answered"
+            If F.Modal AndAlso F.Visible AndAlso Answered.Add(F) Then
                 Captions.Add(F.Text)
                 If Replies.Count > 0 Then
-                    Replies.Dequeue()(F)
+                    Try
+                        Replies.Dequeue()(F)
+                    Catch Ex As Exception
+                        ' A failed reply closes its box, and Run reports the failure.
+                        ReplyFailure = Ex
+                        F.DialogResult = DialogResult.Cancel
+                    End Try
                 Else
                     F.DialogResult = DialogResult.No
                 End If
@@ -99,3 +109,25 @@ Module Raise
         Fire(Box, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
     End Sub
 End Module
+
+''' <summary>All test classes share the forms, so they run in one collection that closes them at the end.</summary>
+<CollectionDefinition("Forms")>
+Public Class FormsCollection
+    Implements ICollectionFixture(Of FormsCleanup)
+End Class
+
+Public Class FormsCleanup
+    Implements IDisposable
+
+    ''' <summary>
+    ''' Disposes the spectrum window and its overlay while their fonts are alive; their
+    ''' finalizers under Mono would lay out controls whose fonts are gone when the test domain unloads.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub()
+                   CalmeVio.My.MyProject.Forms.Form3.Dispose()
+                   CalmeVio.My.MyProject.Forms.Form2.Dispose()
+                   GC.SuppressFinalize(CalmeVio.My.MyProject.Forms.Form1)
+               End Sub)
+    End Sub
+End Class
