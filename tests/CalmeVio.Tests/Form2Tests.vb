@@ -1,0 +1,170 @@
+Imports CalmeVio
+
+<Collection("Forms")>
+Public Class Form2Tests
+    Private ReadOnly Property F2 As Form2
+        Get
+            Return CalmeVio.My.MyProject.Forms.Form2
+        End Get
+    End Property
+
+    Private Function Folder(ByVal Name As String) As String
+        Return IO.Path.Combine(IO.Path.GetTempPath(), "calmevio-" & Name)
+    End Function
+
+    ''' <summary>Form2's File > Open as a user does it: Dialog3's options, then the file dialog.</summary>
+    Private Sub OpenInForm2(ByVal File As String, Optional ByVal Auto As Boolean = False)
+        F2.Show()
+        F2.OpenFileDialog1.FileName = File
+        UI.Replies.Enqueue(Sub(D)
+                               Dim Dialog = CType(D, Dialog3)
+                               Dialog.RadioButton3.Checked = True
+                               Dialog.CheckBox1.Checked = Auto
+                               Dialog.OK_Button.PerformClick()
+                           End Sub)
+        UI.Replies.Enqueue(Sub(D) D.DialogResult = DialogResult.OK)
+        F2.OpenToolStripMenuItem.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Open_ReadsAxisAndPointsInEitherByteOrder()
+        UI.Run(Sub()
+                   For Each Big As Boolean In {False, True}
+                       OpenInForm2(Bruker.Make(Folder("order"), Big))
+                       Assert.Equal(If(Big, "Big endian", "Little endian"), F2.Label13.Text)
+                       Assert.Equal("sample", F2.Label10.Text)
+                       Assert.Equal(Bruker.Points, NPont)
+                       Assert.Equal(Enumerable.Range(1, Bruker.Points).Select(AddressOf Bruker.Intensity).ToArray(), Ygraf.Skip(1).ToArray())
+                       Assert.Equal(Bruker.Hz(1), XnmrHz(1), 6)
+                       Assert.Equal(Bruker.Hz(Bruker.Points), XnmrHz(Bruker.Points), 6)
+                       Assert.True(F2.ToolStripMenuItem1.Enabled)
+                   Next
+                   Assert.Equal(New String() {"Open Experimental Spectrum", "Open", "Open Experimental Spectrum", "Open"}, UI.Captions.ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Open_WithAutoAdjust_PutsTheTmsPeakAtZero()
+        UI.Run(Sub()
+                   OpenInForm2(Bruker.Make(Folder("tms"), False), True)
+                   Dim Tms As Integer = Enumerable.Range(1700, 250).OrderBy(Function(I) -Bruker.Intensity(I)).First()
+                   Assert.Equal(0, XnmrHz(Tms), 6)
+                   Assert.Equal(Bruker.Hz(1) - Bruker.Hz(Tms), XnmrHz(1), 6)
+                   Assert.Equal("Reference: TMS (0.00 ppm)", F2.Label5.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Reference_PickedSignalMovesToItsPpm()
+        UI.Run(Sub()
+                   OpenInForm2(Bruker.Make(Folder("ref"), False))
+                   ' The doublet's right line (796.5 Hz) is taken for CHD2CN, 1.94 ppm.
+                   Dim Peak As Integer = Enumerable.Range(1400, 200).OrderBy(Function(I) Math.Abs(Bruker.Hz(I) - 796.5)).First()
+                   UI.Replies.Enqueue(Sub(D)
+                                          Dim Dialog = CType(D, RefDialog)
+                                          Dialog.ListBox1.SelectedIndex = 8
+                                          Dialog.RadioButton2.Checked = True
+                                          Dialog.OK_Button.PerformClick()
+                                      End Sub)
+                   UI.Replies.Enqueue(Sub(D) D.DialogResult = DialogResult.OK)
+                   F2.ReferenceToolStripMenuItem.PerformClick()
+                   Assert.Equal("CHD2CN", Reference)
+                   Assert.Equal(1.94F, RefValue)
+                   ' Move the mouse over the peak, then click the marker line.
+                   Dim Width As Integer = F2.PictureBox1.ClientRectangle.Width
+                   ' The view holds RefWidth points from HScrollBar1.Value + 1 across the plot.
+                   Dim X As Integer = CInt((Peak - F2.HScrollBar1.Value - 1) * Width / RefWidth)
+                   For Px As Integer = X - 2 To X + 2
+                       Fire(F2.PictureBox1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, Px, 100, 0))
+                       If F2.PictureBox1.Cursor Is Cursors.Hand Then Exit For
+                   Next
+                   Assert.Same(Cursors.Hand, F2.PictureBox1.Cursor)
+                   Fire(F2.Label11, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                   Assert.Equal(1.94 * Bruker.SFO1, XnmrHz(Peak), 3)
+                   Assert.Equal("Reference: CHD2CN (1.94 ppm)", F2.Label5.Text)
+                   Assert.Equal(New String() {"Open Experimental Spectrum", "Open", "Reference", "Find Reference"}, UI.Captions.ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SendToSimulator_LaysTheSpectrumOverForm1()
+        UI.Run(Sub()
+                   Dim F = CalmeVio.My.MyProject.Forms.Form1
+                   Enter(F.TextBox1, "1")
+                   Enter(F.TextBox2_1, "800")
+                   Enter(F.TextBox3_1, "1")
+                   Enter(F.TextBoxJ1_1, "7")
+                   F.ButtonGo.PerformClick()
+                   OpenInForm2(Bruker.Make(Folder("send"), False))
+                   F2.ToolStripMenuItem1.PerformClick()
+                   Assert.False(F2.Visible)
+                   Assert.True(ExpEspLido)
+                   Assert.True(F.Panel7.Visible)
+                   Assert.Equal(F.TrackBar2.Value, F.TrackBar6.Value)
+                   Assert.Equal(XnmrHz.Skip(1).ToArray(), Xexp.Skip(1).ToArray())
+                   Assert.Equal(Ygraf.Skip(1).ToArray(), Yexp.Skip(1).ToArray())
+                   ' The two lines of the doublet are the labelled maxima in Form1's window.
+                   Dim Maxima = Enumerable.Range(1, NMaxExpLoc).Select(Function(I) Xexp(maxexpNum(I))).OrderBy(Function(V) V).ToArray()
+                   Assert.Equal(2, Maxima.Length)
+                   Assert.Equal(796.5, Maxima(0), 0)
+                   Assert.Equal(803.5, Maxima(1), 0)
+                   F.ExperimentalSpectrumToolStripMenuItem.PerformClick()
+                   Assert.False(ShowExpSpec)
+                   F.ExperimentalSpectrumToolStripMenuItem.PerformClick()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SavePoints_WritesOneIntensityALine()
+        UI.Run(Sub()
+                   OpenInForm2(Bruker.Make(Folder("save"), True))
+                   Dim Path As String = IO.Path.Combine(Folder("save"), "points.txt")
+                   UI.FileOk(F2.SaveFileDialog1, Path)
+                   Assert.Equal(Enumerable.Range(1, Bruker.Points).Select(Function(I) CStr(Bruker.Intensity(I))).ToArray(), IO.File.ReadAllLines(Path))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ZoomAndExpand_NarrowTheWindow()
+        UI.Run(Sub()
+                   OpenInForm2(Bruker.Make(Folder("zoom"), False))
+                   Assert.False(F2.HScrollBar1.Enabled)
+                   ' Zoom In moves each end a tenth of the span in: points 206 to 1843.
+                   F2.Command12.PerformClick()
+                   Assert.True(F2.HScrollBar1.Enabled)
+                   Assert.Equal(205, F2.HScrollBar1.Value)
+                   Assert.Equal(Bruker.Points - 1 - (1843 - 206 + 1), F2.HScrollBar1.Maximum)
+                   F2.Command13.PerformClick()
+                   F2.Command3.PerformClick()
+                   Assert.False(F2.HScrollBar1.Enabled)
+                   ' Drag over the plot, then click the overlay: Expand.
+                   Dim Width As Integer = F2.PictureBox1.ClientRectangle.Width
+                   Fire(F2.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, Width \ 4, 100, 0))
+                   Fire(F2.PictureBox1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, Width \ 2, 100, 0))
+                   Assert.True(F2.Button4.Enabled)
+                   Fire(CalmeVio.My.MyProject.Forms.Form3, "OnClick", EventArgs.Empty)
+                   Assert.False(CalmeVio.My.MyProject.Forms.Form3.Visible)
+                   Dim PerPixel As Double = Width / (Bruker.Points - 1)
+                   Assert.Equal(CInt((Width \ 4) / PerPixel + 1) - 1, F2.HScrollBar1.Value)
+                   Assert.True(F2.HScrollBar1.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Open_RefusesOtherFilesNucleiAndAMissingAcqus()
+        UI.Run(Sub()
+                   Dim R As String = Bruker.Make(Folder("refuse"), False)
+                   OpenInForm2(IO.Path.Combine(IO.Path.GetDirectoryName(R), "procs"))
+                   Assert.Equal("File type unsupported", UI.Captions.Last())
+                   Assert.True(NotOpen)
+                   NotOpen = False
+                   OpenInForm2(Bruker.Make(Folder("refuse"), False, "<13C>"))
+                   Assert.Equal("Only 1H NMR files!", UI.Captions.Last())
+                   Assert.True(NotOpen)
+                   NotOpen = False
+                   OpenInForm2(Bruker.Make(Folder("refuse"), False, WithAcqus:=False))
+                   Assert.Equal("Error!", UI.Captions.Last())
+                   Assert.Equal("Little endian", F2.Label13.Text)
+               End Sub)
+    End Sub
+End Class
