@@ -15,13 +15,17 @@ Module Bruker
         Return CInt(1000 + Peak(3, 500000) + Peak(796.5, 1000000) + Peak(803.5, 1000000))
     End Function
 
-    ''' <summary>Writes the set under Folder (acqus two levels above 1r, as Bruker does) and returns the 1r path.</summary>
-    Public Function Make(ByVal Folder As String, ByVal BigEndian As Boolean, Optional ByVal Nucleus As String = "<1H>", Optional ByVal WithAcqus As Boolean = True) As String
-        Dim PData As String = IO.Path.Combine(Folder, "sample", "1", "pdata", "1")
+    ''' <summary>
+    ''' Writes the set under Folder and returns the 1r path: acqus two levels above 1r, as Bruker
+    ''' does, or all three files in Folder itself when Flat.
+    ''' </summary>
+    Public Function Make(ByVal Folder As String, ByVal BigEndian As Boolean, Optional ByVal Nucleus As String = "<1H>", Optional ByVal WithAcqus As Boolean = True, Optional ByVal Flat As Boolean = False) As String
+        Dim Acq As String = If(Flat, Folder, IO.Path.Combine(Folder, "sample", "1"))
+        Dim PData As String = If(Flat, Folder, IO.Path.Combine(Acq, "pdata", "1"))
         If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
         IO.Directory.CreateDirectory(PData)
         If WithAcqus Then
-            IO.File.WriteAllText(IO.Path.Combine(Folder, "sample", "1", "acqus"), "##TITLE= test" & vbLf & "##$NUC1= " & Nucleus & vbLf &
+            IO.File.WriteAllText(IO.Path.Combine(Acq, "acqus"), "##TITLE= test" & vbLf & "##$NUC1= " & Nucleus & vbLf &
                                  "##$O1= 1600" & vbLf & "##$SFO1= 400.13" & vbLf & "##$SW_h= 4000" & vbLf & "##$TD= 4096" & vbLf)
         End If
         IO.File.WriteAllText(IO.Path.Combine(PData, "procs"), "##$BYTORDP= " & If(BigEndian, "1", "0") & vbLf & "##$SF= 400.13" & vbLf)
@@ -34,4 +38,23 @@ Module Bruker
         IO.File.WriteAllBytes(IO.Path.Combine(PData, "1r"), Data.ToArray())
         Return IO.Path.Combine(PData, "1r")
     End Function
+
+    Public Function Folder(ByVal Name As String) As String
+        Return IO.Path.Combine(IO.Path.GetTempPath(), "calmevio-" & Name)
+    End Function
+
+    ''' <summary>Form2's File > Open as a user does it: Dialog3's options, then the file dialog.</summary>
+    Public Sub OpenInForm2(ByVal File As String, Optional ByVal Auto As Boolean = False)
+        Dim F2 As CalmeVio.Form2 = CalmeVio.My.MyProject.Forms.Form2
+        F2.Show()
+        F2.OpenFileDialog1.FileName = File
+        UI.Replies.Enqueue(Sub(D)
+                               Dim Dialog = CType(D, CalmeVio.Dialog3)
+                               Dialog.RadioButton3.Checked = True
+                               Dialog.CheckBox1.Checked = Auto
+                               Dialog.OK_Button.PerformClick()
+                           End Sub)
+        UI.Replies.Enqueue(Sub(D) D.DialogResult = DialogResult.OK)
+        F2.OpenToolStripMenuItem.PerformClick()
+    End Sub
 End Module

@@ -99,11 +99,13 @@ Public Class Form1Tests
                    Fire(F.TrackBar5, "OnScroll", EventArgs.Empty)
                    Assert.Equal(40S, Altura)
                    F.TrackBar1.Value = 10
+                   F.TrackBar5.Value = 24
                    F.TrackBar3.Value = 50
                    F.TrackBar4.Value = 10
                    Fire(F.TrackBar4, "OnScroll", EventArgs.Empty)
                    Fire(F.TrackBar3, "OnScroll", EventArgs.Empty)
                    Fire(F.TrackBar1, "OnScroll", EventArgs.Empty)
+                   Fire(F.TrackBar5, "OnScroll", EventArgs.Empty)
                End Sub)
     End Sub
 

@@ -8,29 +8,11 @@ Public Class Form2Tests
         End Get
     End Property
 
-    Private Function Folder(ByVal Name As String) As String
-        Return IO.Path.Combine(IO.Path.GetTempPath(), "calmevio-" & Name)
-    End Function
-
-    ''' <summary>Form2's File > Open as a user does it: Dialog3's options, then the file dialog.</summary>
-    Private Sub OpenInForm2(ByVal File As String, Optional ByVal Auto As Boolean = False)
-        F2.Show()
-        F2.OpenFileDialog1.FileName = File
-        UI.Replies.Enqueue(Sub(D)
-                               Dim Dialog = CType(D, Dialog3)
-                               Dialog.RadioButton3.Checked = True
-                               Dialog.CheckBox1.Checked = Auto
-                               Dialog.OK_Button.PerformClick()
-                           End Sub)
-        UI.Replies.Enqueue(Sub(D) D.DialogResult = DialogResult.OK)
-        F2.OpenToolStripMenuItem.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub Open_ReadsAxisAndPointsInEitherByteOrder()
         UI.Run(Sub()
                    For Each Big As Boolean In {False, True}
-                       OpenInForm2(Bruker.Make(Folder("order"), Big))
+                       OpenInForm2(Bruker.Make(Bruker.Folder("order"), Big))
                        Assert.Equal(If(Big, "Big endian", "Little endian"), F2.Label13.Text)
                        Assert.Equal("sample", F2.Label10.Text)
                        Assert.Equal(Bruker.Points, NPont)
@@ -46,7 +28,7 @@ Public Class Form2Tests
     <Fact>
     Public Sub Open_WithAutoAdjust_PutsTheTmsPeakAtZero()
         UI.Run(Sub()
-                   OpenInForm2(Bruker.Make(Folder("tms"), False), True)
+                   OpenInForm2(Bruker.Make(Bruker.Folder("tms"), False), True)
                    Dim Tms As Integer = Enumerable.Range(1700, 250).OrderBy(Function(I) -Bruker.Intensity(I)).First()
                    Assert.Equal(0, XnmrHz(Tms), 6)
                    Assert.Equal(Bruker.Hz(1) - Bruker.Hz(Tms), XnmrHz(1), 6)
@@ -57,7 +39,7 @@ Public Class Form2Tests
     <Fact>
     Public Sub Reference_PickedSignalMovesToItsPpm()
         UI.Run(Sub()
-                   OpenInForm2(Bruker.Make(Folder("ref"), False))
+                   OpenInForm2(Bruker.Make(Bruker.Folder("ref"), False))
                    ' The doublet's right line (796.5 Hz) is taken for CHD2CN, 1.94 ppm.
                    Dim Peak As Integer = Enumerable.Range(1400, 200).OrderBy(Function(I) Math.Abs(Bruker.Hz(I) - 796.5)).First()
                    UI.Replies.Enqueue(Sub(D)
@@ -95,7 +77,7 @@ Public Class Form2Tests
                    Enter(F.TextBox3_1, "1")
                    Enter(F.TextBoxJ1_1, "7")
                    F.ButtonGo.PerformClick()
-                   OpenInForm2(Bruker.Make(Folder("send"), False))
+                   OpenInForm2(Bruker.Make(Bruker.Folder("send"), False))
                    F2.ToolStripMenuItem1.PerformClick()
                    Assert.False(F2.Visible)
                    Assert.True(ExpEspLido)
@@ -117,17 +99,49 @@ Public Class Form2Tests
     <Fact>
     Public Sub SavePoints_WritesOneIntensityALine()
         UI.Run(Sub()
-                   OpenInForm2(Bruker.Make(Folder("save"), True))
-                   Dim Path As String = IO.Path.Combine(Folder("save"), "points.txt")
+                   OpenInForm2(Bruker.Make(Bruker.Folder("save"), True))
+                   Dim Path As String = IO.Path.Combine(Bruker.Folder("save"), "points.txt")
                    UI.FileOk(F2.SaveFileDialog1, Path)
                    Assert.Equal(Enumerable.Range(1, Bruker.Points).Select(Function(I) CStr(Bruker.Intensity(I))).ToArray(), IO.File.ReadAllLines(Path))
                End Sub)
     End Sub
 
     <Fact>
+    Public Sub OpenExampleWithFormula_LoadsTheSystemPictureAndSpectrum()
+        UI.Run(Sub()
+                   Dim F = CalmeVio.My.MyProject.Forms.Form1
+                   Dim Dir As String = Bruker.Folder("example")
+                   Bruker.Make(Dir, False, Flat:=True)
+                   IO.File.Copy(IO.Path.Combine(My.Application.Info.DirectoryPath, "Examples", "1a_15-Deoxygoyazensolide (Example 1a)", "Formula.emf"), IO.Path.Combine(Dir, "Formula.emf"))
+                   Enter(F.TextBox1, "1")
+                   Enter(F.TextBox2_1, "800")
+                   Enter(F.TextBox3_1, "1")
+                   Enter(F.TextBoxJ1_1, "7")
+                   F.ButtonGo.PerformClick()
+                   UI.FileOk(F.SaveFileDialog1, IO.Path.Combine(Dir, "example.txt"))
+                   Enter(F.TextBox2_1, "1000")
+                   F.ButtonGo.PerformClick()
+                   F.PictureBox8.Image = Nothing
+                   ExpEspLido = False
+                   ' The menu item arms the full open; its file dialog's OK then runs FileOk.
+                   UI.Replies.Enqueue(Sub(D) D.DialogResult = DialogResult.Cancel)
+                   F.ToolStripMenuItem4.PerformClick()
+                   UI.FileOk(F.OpenFileDialog1, IO.Path.Combine(Dir, "example.txt"))
+                   Assert.Equal(800.0F, ChemShiftH(1))
+                   Assert.NotNull(F.PictureBox8.Image)
+                   Assert.True(F.PictureBox8.Visible)
+                   Assert.True(ExpEspLido)
+                   Assert.Equal("Reference: TMS (0.00 ppm)", F2.Label5.Text)
+                   Assert.Equal(Bruker.Points, NPont)
+                   Assert.False(OpenTutti)
+                   Assert.Equal(1, UI.Captions.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ZoomAndExpand_NarrowTheWindow()
         UI.Run(Sub()
-                   OpenInForm2(Bruker.Make(Folder("zoom"), False))
+                   OpenInForm2(Bruker.Make(Bruker.Folder("zoom"), False))
                    Assert.False(F2.HScrollBar1.Enabled)
                    ' Zoom In moves each end a tenth of the span in: points 206 to 1843.
                    F2.Command12.PerformClick()
@@ -153,16 +167,16 @@ Public Class Form2Tests
     <Fact>
     Public Sub Open_RefusesOtherFilesNucleiAndAMissingAcqus()
         UI.Run(Sub()
-                   Dim R As String = Bruker.Make(Folder("refuse"), False)
+                   Dim R As String = Bruker.Make(Bruker.Folder("refuse"), False)
                    OpenInForm2(IO.Path.Combine(IO.Path.GetDirectoryName(R), "procs"))
                    Assert.Equal("File type unsupported", UI.Captions.Last())
                    Assert.True(NotOpen)
                    NotOpen = False
-                   OpenInForm2(Bruker.Make(Folder("refuse"), False, "<13C>"))
+                   OpenInForm2(Bruker.Make(Bruker.Folder("refuse"), False, "<13C>"))
                    Assert.Equal("Only 1H NMR files!", UI.Captions.Last())
                    Assert.True(NotOpen)
                    NotOpen = False
-                   OpenInForm2(Bruker.Make(Folder("refuse"), False, WithAcqus:=False))
+                   OpenInForm2(Bruker.Make(Bruker.Folder("refuse"), False, WithAcqus:=False))
                    Assert.Equal("Error!", UI.Captions.Last())
                    Assert.Equal("Little endian", F2.Label13.Text)
                End Sub)
