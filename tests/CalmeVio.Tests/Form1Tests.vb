@@ -143,6 +143,26 @@ Public Class Form1Tests
                    Assert.Equal("Hb", NameH(2))
                    Assert.Equal(4S, NLinTot)
                    Assert.Empty(UI.Captions)
+                   ' A file whose lines have no "#" tag ends in the load's error message.
+                   IO.File.WriteAllLines(Path, {"Title", "1 #NH", "1000"})
+                   UI.FileOk(F.OpenFileDialog1, Path)
+                   Assert.Equal(New String() {"Ops!!"}, UI.Captions.ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Counts_AreClampedToTheBoxesThereAre()
+        UI.Run(Sub()
+                   Enter(F.TextBox1, "7")
+                   Assert.Equal(4S, NH)
+                   Assert.Equal("4", F.TextBox1.Text)
+                   Enter(F.TextBox1, "0")
+                   Assert.Equal(1S, NH)
+                   Enter(F.TextBox2_1, "1000")
+                   Enter(F.TextBox3_1, "12")
+                   Assert.Equal(10S, NJ(1))
+                   Assert.Equal("10", F.TextBox3_1.Text)
+                   Assert.True(F.TextBoxJ1_10.Visible)
                End Sub)
     End Sub
 
