@@ -21,14 +21,7 @@ Public Class DialogTests
     <Fact>
     Public Sub Dialog2_OK_MovesTheJLabelUntilAFileIsOpened()
         UI.Run(Sub()
-                   Enter(F.TextBox1, "2")
-                   Enter(F.TextBox2_1, "1000")
-                   Enter(F.TextBox2_2, "1010")
-                   Enter(F.TextBox3_1, "1")
-                   Enter(F.TextBox3_2, "1")
-                   Enter(F.TextBoxJ1_1, "7")
-                   Enter(F.TextBoxJ2_1, "7")
-                   F.ButtonGo.PerformClick()
+                   TypeSystem({"1000", "7"}, {"1010", "7"})
                    Dim Path As String = IO.Path.Combine(IO.Path.GetTempPath(), "calmevio-dialog2.txt")
                    UI.FileOk(F.SaveFileDialog1, Path)
                    ' H1 has the lower shift, so its J label starts right of its right branch (x 606).

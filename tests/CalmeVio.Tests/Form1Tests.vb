@@ -8,18 +8,6 @@ Public Class Form1Tests
         End Get
     End Property
 
-    ''' <summary>Two hydrogens, one coupling each, entered with the keyboard, then Go.</summary>
-    Private Sub TypeTwoDoublets()
-        Enter(F.TextBox1, "2")
-        Enter(F.TextBox2_1, "1000")
-        Enter(F.TextBox2_2, "1010")
-        Enter(F.TextBox3_1, "1")
-        Enter(F.TextBox3_2, "1")
-        Enter(F.TextBoxJ1_1, "7")
-        Enter(F.TextBoxJ2_1, "7")
-        F.ButtonGo.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub Start_DrawsTheOpeningExample()
         UI.Run(Sub()
@@ -51,7 +39,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub TypedSystem_GivesTwoDoubletsThroughGo()
         UI.Run(Sub()
-                   TypeTwoDoublets()
+                   TypeSystem({"1000", "7"}, {"1010", "7"})
                    Assert.Equal(2S, NH)
                    Assert.Equal(4S, NLinTot)
                    Assert.Equal(New Single() {996.5, 1003.5, 1006.5, 1013.5}, Enumerable.Range(1, 4).Select(Function(I) LGeral(I).ChemShift).ToArray())
@@ -64,12 +52,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub CoincidentLines_MergeIntoATriplet()
         UI.Run(Sub()
-                   Enter(F.TextBox1, "1")
-                   Enter(F.TextBox2_1, "1000")
-                   Enter(F.TextBox3_1, "2")
-                   Enter(F.TextBoxJ1_1, "7")
-                   Enter(F.TextBoxJ1_2, "7")
-                   F.ButtonGo.PerformClick()
+                   TypeSystem({"1000", "7", "7"})
                    Assert.Equal(3S, NLinTot)
                    Assert.Equal(New Single() {993, 1000, 1007}, Enumerable.Range(1, 3).Select(Function(I) LGeral(I).ChemShift).ToArray())
                    Assert.Equal(New Single() {0.25, 0.5, 0.25}, Enumerable.Range(1, 3).Select(Function(I) LGeral(I).Intens).ToArray())
@@ -79,7 +62,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub Sliders_RedrawAtTheScaleTheyName()
         UI.Run(Sub()
-                   TypeTwoDoublets()
+                   TypeSystem({"1000", "7"}, {"1010", "7"})
                    Dim Gap As Integer = PeakSim(2).Hpos - PeakSim(1).Hpos
                    F.TrackBar1.Value = 20
                    Fire(F.TrackBar1, "OnScroll", EventArgs.Empty)
@@ -112,10 +95,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub HistogramToggle_RemovesTheLineBars()
         UI.Run(Sub()
-                   Enter(F.TextBox1, "1")
-                   Enter(F.TextBox2_1, "1000")
-                   Enter(F.TextBox3_1, "0")
-                   F.ButtonGo.PerformClick()
+                   TypeSystem({"1000"})
                    Dim X As Integer = (F.PictureBox1.Width + 1) \ 2
                    Dim Y As Integer = F.PictureBox1.Height - 30
                    Assert.Equal(Color.Black.ToArgb(), Pic1.GetPixel(X, Y).ToArgb())
@@ -130,7 +110,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub SaveThenOpen_RoundTripsTheSystem()
         UI.Run(Sub()
-                   TypeTwoDoublets()
+                   TypeSystem({"1000", "7"}, {"1010", "7"})
                    NameH(2) = "Hb"
                    Dim Path As String = IO.Path.Combine(IO.Path.GetTempPath(), "calmevio-system.txt")
                    UI.FileOk(F.SaveFileDialog1, Path)
@@ -169,7 +149,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub InvalidText_ShowsTheMessageAndKeepsTheValue()
         UI.Run(Sub()
-                   TypeTwoDoublets()
+                   TypeSystem({"1000", "7"}, {"1010", "7"})
                    Enter(F.TextBox2_1, "10a0")
                    Assert.Equal(1000.0F, ChemShiftH(1))
                    Enter(F.TextBoxJ1_1, "-7")

@@ -72,11 +72,7 @@ Public Class Form2Tests
     Public Sub SendToSimulator_LaysTheSpectrumOverForm1()
         UI.Run(Sub()
                    Dim F = CalmeVio.My.MyProject.Forms.Form1
-                   Enter(F.TextBox1, "1")
-                   Enter(F.TextBox2_1, "800")
-                   Enter(F.TextBox3_1, "1")
-                   Enter(F.TextBoxJ1_1, "7")
-                   F.ButtonGo.PerformClick()
+                   TypeSystem({"800", "7"})
                    OpenInForm2(Bruker.Make(Bruker.Folder("send"), False))
                    F2.ToolStripMenuItem1.PerformClick()
                    Assert.False(F2.Visible)
@@ -113,14 +109,9 @@ Public Class Form2Tests
                    Dim Dir As String = Bruker.Folder("example")
                    Bruker.Make(Dir, False, Flat:=True)
                    IO.File.Copy(IO.Path.Combine(My.Application.Info.DirectoryPath, "Examples", "1a_15-Deoxygoyazensolide (Example 1a)", "Formula.emf"), IO.Path.Combine(Dir, "Formula.emf"))
-                   Enter(F.TextBox1, "1")
-                   Enter(F.TextBox2_1, "800")
-                   Enter(F.TextBox3_1, "1")
-                   Enter(F.TextBoxJ1_1, "7")
-                   F.ButtonGo.PerformClick()
+                   TypeSystem({"800", "7"})
                    UI.FileOk(F.SaveFileDialog1, IO.Path.Combine(Dir, "example.txt"))
-                   Enter(F.TextBox2_1, "1000")
-                   F.ButtonGo.PerformClick()
+                   TypeSystem({"1000", "7"})
                    F.PictureBox8.Image = Nothing
                    ExpEspLido = False
                    ' The menu item arms the full open; its file dialog's OK then runs FileOk.

@@ -30,10 +30,7 @@ Public Class StandInTests
     <Fact>
     Public Sub ApiMode_GoDrawsTheBaselineAndTheSplittingLines()
         UI.Run(Sub()
-                   Enter(F.TextBox1, "1")
-                   Enter(F.TextBox2_1, "1000")
-                   Enter(F.TextBox3_1, "1")
-                   Enter(F.TextBoxJ1_1, "7")
+                   TypeSystem({"1000", "7"})
                    Dim Lines() As String
                    Try
                        Lines = Logged(Sub() F.DrawingThroughAPIToolStripMenuItem.PerformClick())

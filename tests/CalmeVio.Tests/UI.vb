@@ -108,6 +108,28 @@ Module Raise
         Box.Text = Text
         Fire(Box, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
     End Sub
+
+    ''' <summary>
+    ''' Types a spin system into Form1 with the keyboard, a row a hydrogen (its shift, then its
+    ''' couplings), and presses Go.
+    ''' </summary>
+    Public Sub TypeSystem(ByVal ParamArray Rows As String()())
+        Dim F As CalmeVio.Form1 = CalmeVio.My.MyProject.Forms.Form1
+        Dim Box = Function(Group As GroupBox, Name As String) CType(Group.Controls(Name), TextBox)
+        Enter(F.TextBox1, CStr(Rows.Length))
+        For H As Integer = 1 To Rows.Length
+            Enter(Box(F.GroupBox2, "TextBox2_" & H), Rows(H - 1)(0))
+        Next
+        For H As Integer = 1 To Rows.Length
+            Enter(Box(F.GroupBox3, "TextBox3_" & H), CStr(Rows(H - 1).Length - 1))
+        Next
+        For H As Integer = 1 To Rows.Length
+            For K As Integer = 1 To Rows(H - 1).Length - 1
+                Enter(Box(F.GroupBox4, "TextBoxJ" & H & "_" & K), Rows(H - 1)(K))
+            Next
+        Next
+        F.ButtonGo.PerformClick()
+    End Sub
 End Module
 
 ''' <summary>All test classes share the forms, so they run in one collection that closes them at the end.</summary>
