@@ -439,9 +439,10 @@ Partial Public Class Form2
         ElseIf (button = 0) And (FrequencyHzToolStripMenuItem.Checked Or ChemicalShiftppmAndToolStripMenuItem.Checked) And
                                                                                FindingReference = False Then
             ToolTip1.SetToolTip(PictureBox1, "")
-            ' Label11 follows the pointer's x, so the pointer sits over the marker line. In
-            ' reference mode the left click then reaches Label11_MouseDown rather than the picture
-            ' box.
+            ' Label11 follows the pointer's x; PictureBox1's one-pixel border puts the marker line
+            ' just left of the pointer, so a right click reaches the picture box. In reference mode
+            ' the wider marker over a peak covers the pointer, so the left click then reaches
+            ' Label11_MouseDown rather than the picture box.
             Label11.Left = CInt(Xsignal + PictureBox1.Left)
             Label11.Visible = True
 

@@ -56,11 +56,15 @@ Public Class Form2Tests
                    Dim Width As Integer = F2.PictureBox1.ClientRectangle.Width
                    ' The view holds RefWidth points from HScrollBar1.Value + 1 across the plot.
                    Dim X As Integer = CInt((Peak - F2.HScrollBar1.Value - 1) * Width / RefWidth)
-                   For Px As Integer = X - 2 To X + 2
+                   Dim Px As Integer
+                   For Px = X - 2 To X + 2
                        Fire(F2.PictureBox1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, Px, 100, 0))
                        If F2.PictureBox1.Cursor Is Cursors.Hand Then Exit For
                    Next
                    Assert.Same(Cursors.Hand, F2.PictureBox1.Cursor)
+                   ' Over a peak the wider marker covers the pointer, so it takes the click.
+                   Dim Pointer As Point = F2.Panel1.PointToClient(F2.PictureBox1.PointToScreen(New Point(Px, 100)))
+                   Assert.Same(F2.Label11, F2.Panel1.GetChildAtPoint(Pointer, GetChildAtPointSkip.Invisible))
                    Fire(F2.Label11, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                    Assert.Equal(1.94 * Bruker.SFO1, XnmrHz(Peak), 3)
                    Assert.Equal("Reference: CHD2CN (1.94 ppm)", F2.Label5.Text)
@@ -152,6 +156,33 @@ Public Class Form2Tests
                    Dim PerPixel As Double = Width / (Bruker.Points - 1)
                    Assert.Equal(CInt((Width \ 4) / PerPixel + 1) - 1, F2.HScrollBar1.Value)
                    Assert.True(F2.HScrollBar1.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Readout_RightClickOnAPeakReachesThePlotAndCentresIt()
+        UI.Run(Sub()
+                   OpenInForm2(Bruker.Make(Bruker.Folder("centre"), False))
+                   ' Three zooms show points 501 to 1548, so a window centred on the doublet fits.
+                   For I As Integer = 1 To 3
+                       F2.Command12.PerformClick()
+                   Next
+                   F2.Button2.PerformClick()
+                   Dim Width As Integer = F2.PictureBox1.ClientRectangle.Width
+                   Dim X As Integer = Enumerable.Range(0, Width).First(Function(Px)
+                                                                           Fire(F2.PictureBox1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, Px, 100, 0))
+                                                                           Return F2.PictureBox1.Cursor Is Cursors.Cross
+                                                                       End Function)
+                   Dim Point = Function() CInt(F2.Label8.Text.Substring("Point # ".Length))
+                   Dim Peak As Integer = Point()
+                   ' The marker line beside the pointer must leave the click to the plot.
+                   Dim Pointer As Point = F2.Panel1.PointToClient(F2.PictureBox1.PointToScreen(New Point(X, 100)))
+                   Assert.Same(F2.PictureBox1, F2.Panel1.GetChildAtPoint(Pointer, GetChildAtPointSkip.Invisible))
+                   Fire(F2.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, X, 100, 0))
+                   Fire(F2.PictureBox1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, Width \ 2, 100, 0))
+                   ' The middle pixel now reads the peak, give or take the one point a pixel rounds to.
+                   Assert.InRange(Point(), Peak - 1, Peak + 1)
+                   F2.Button2.PerformClick()
                End Sub)
     End Sub
 
