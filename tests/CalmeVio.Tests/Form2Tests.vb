@@ -173,15 +173,15 @@ Public Class Form2Tests
                                                                            Fire(F2.PictureBox1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, Px, 100, 0))
                                                                            Return F2.PictureBox1.Cursor Is Cursors.Cross
                                                                        End Function)
-                   Dim Point = Function() CInt(F2.Label8.Text.Substring("Point # ".Length))
-                   Dim Peak As Integer = Point()
+                   Dim ReadPoint = Function() CInt(F2.Label8.Text.Substring("Point # ".Length))
+                   Dim Peak As Integer = ReadPoint()
                    ' The marker line beside the pointer must leave the click to the plot.
                    Dim Pointer As Point = F2.Panel1.PointToClient(F2.PictureBox1.PointToScreen(New Point(X, 100)))
                    Assert.Same(F2.PictureBox1, F2.Panel1.GetChildAtPoint(Pointer, GetChildAtPointSkip.Invisible))
                    Fire(F2.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, X, 100, 0))
                    Fire(F2.PictureBox1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, Width \ 2, 100, 0))
                    ' The middle pixel now reads the peak, give or take the one point a pixel rounds to.
-                   Assert.InRange(Point(), Peak - 1, Peak + 1)
+                   Assert.InRange(ReadPoint(), Peak - 1, Peak + 1)
                    F2.Button2.PerformClick()
                End Sub)
     End Sub
