@@ -59,6 +59,7 @@ Partial Public Class Form1
         Y1 = Y2
         X2 = PictureBox1.Left - PictureBox2.Left - 1
         GrContour.DrawLine(Pens.Black, X1, Y1, X2, Y2)
+        GrContour.Dispose()
         PictureBox2.Image = Pic2
         PictureBox2.Refresh()
 

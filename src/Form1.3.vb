@@ -299,7 +299,7 @@ Partial Public Class Form1
         Hfont = CreateFont(-Height, Angle, 900, 900, 400, Charset, italic, Underline, Strikeout, OutPrecision, ClipPrecision, Quality, PitchAndFamily, faceName)
         faceName = "Arial"
         ' Weight 700 is bold, and the nonzero italic flag gives italic.
-        HfontExp = CreateFont(-Height, Angle, 900, 900, 700, Charset, -1, Underline, Strikeout, OutPrecision, 0, Quality, PitchAndFamily, faceName)
+        HfontExp = CreateFont(-Height, Angle, 900, 900, 700, -1, Underline, Strikeout, Charset, OutPrecision, 0, Quality, PitchAndFamily, faceName)
         faceName = "Arial"
         HfontSim = CreateFont(-Height, Angle, 900, 900, 400, Charset, italic, Underline, Strikeout, OutPrecision, ClipPrecision, Quality, PitchAndFamily, faceName)
         faceName = "Arial"
@@ -339,6 +339,7 @@ Partial Public Class Form1
         DeleteObject(HfontHor)
         DeleteObject(HfontExp)
         DeleteObject(HfontSim)
+        ReleaseDC(PictureBox1.Handle, DC)
     End Sub
     Private Sub Antiga_()
         Dim DC As Integer, Hfont As Integer, Height As Integer, weight As Integer
@@ -386,7 +387,10 @@ Partial Public Class Form1
         PictureBox1.Image = Nothing
         PictureBox1.Image = System.Drawing.Image.FromFile(FilNam)
         Call OpenClipboard(Me.Handle)
-        DC = GetDC(PictureBox1.Handle)
+        ' EmptyClipboard makes this window the clipboard owner. The handle is FilNam's metafile,
+        ' which the system owns once SetClipboardData accepts it.
+        Call EmptyClipboard()
+        DC = GetEnhMetaFile(FilNam)
         ' Clipboard format 14 is CF_ENHMETAFILE.
         Call SetClipboardData(14, DC)
         Call CloseClipboard()

@@ -226,6 +226,7 @@ ErrorHandler:
         h.DrawLine(Pens.Black, 4, 10, 4, 20)
         h.DrawLine(Pens.Red, 5, 5, 5, 15)
         h.DrawLine(Pens.Black, 6, 0, 6, 10)
+        g.Dispose() : h.Dispose()
 
     End Sub
 
@@ -274,7 +275,7 @@ ErrorHandler:
         PictureBox4.Refresh()
         'spectrum
         GraphicsBitMapExpSpe = System.Drawing.Graphics.FromImage(Pic3)
-        GraphicsBitMapExpSpe.Clear(PictureBox4.BackColor)
+        GraphicsBitMapExpSpe.Clear(PictureBox3.BackColor)
         GraphicsBitMapExpSpe.SmoothingMode = Drawing.Drawing2D.SmoothingMode.HighQuality
         Title = "Simulated Spectrum Amplitude"
         X = PictureBox3.Width - 3
@@ -409,7 +410,7 @@ ErrorHandler:
                 ' effect in this mode (or the isotropic one), so this call has to come first.
                 Module1.SetMapMode(hMF, 8)
                 Module2.SetWindowExtEx(hMF, rectAreaClip.Right_Renamed - rectAreaClip.Left_Renamed, rectAreaClip.Bottom - rectAreaClip.Top, CType(Nothing, Size))
-                Module2.SetViewportExtEx(hMF, Mylpemh.rclBounds.Right_Renamed + Mylpemh.rclBounds.Left_Renamed, Mylpemh.rclBounds.Bottom + Mylpemh.rclBounds.Top, CType(Nothing, Size))
+                Module2.SetViewportExtEx(hMF, Mylpemh.rclBounds.Right_Renamed - Mylpemh.rclBounds.Left_Renamed, Mylpemh.rclBounds.Bottom - Mylpemh.rclBounds.Top, CType(Nothing, Size))
                 Module1.PlayEnhMetaFile(hMF, HandleFil, rectAreaClip)
             Else
                 MsgBox("NECA DE PITIBIRIBA")

@@ -269,7 +269,8 @@ Module Module1
 		Next
 		For Ch = 1 To NLinTot - 1
 			For Ch2 = (Ch + 1) To NLinTot
-				If LGeral(Ch2).ChemShift = LGeral(Ch).ChemShift Then 'para linhas que vão estar sobrepostas
+				' The For bound was read before any merge, so Ch2 past the shortened NLinTot is skipped.
+				If Ch2 <= NLinTot AndAlso LGeral(Ch2).ChemShift = LGeral(Ch).ChemShift Then 'para linhas que vão estar sobrepostas
 					LGeral(Ch).Intens = LGeral(Ch).Intens + LGeral(Ch2).Intens
 					For J = Ch2 To NLinTot - 1 ' Empurrando linhas
 						LGeral(J) = LGeral(J + 1)
@@ -295,6 +296,7 @@ Module Module1
 	Sub DesenhaChaves()
 		Dim Graf2 As Graphics = Graphics.FromImage(Pic1), H As Short, MedChFR As Single, MedCh As Single, MedCs As Single, LeftJ As Single, RightJ As Single, I As Short, K As Short, DX As Single
 		If ShowSplitDiagram = False Then
+			Graf2.Dispose()
 			Exit Sub
 		End If
 		Dim Ch As String, Ch2 As String = "VB Drawing Mode"
@@ -335,6 +337,7 @@ Module Module1
 				Next
 			Next
 		Next
+		Graf2.Dispose() : Fonte.Dispose()
 		If ShowLabelJ Then LabelJ()
 	End Sub
 
@@ -499,7 +502,7 @@ Module Module1
 		Dim Fonte As New Font("Arial", 10), Fonte2 As Font, GP As GraphicsPath, M1 As Matrix, M2 As Matrix
 		formato = New StringFormat
 		formato.FormatFlags = StringFormatFlags.DirectionVertical
-		If ShowLorGau = False Then Exit Sub
+		If ShowLorGau = False Then Grafico.Dispose() : Fonte.Dispose() : Exit Sub
 		StrSizeF = New SizeF(100, 200)
 		stringSize = New SizeF
 		Grafico.SmoothingMode = Drawing2D.SmoothingMode.HighQuality 'Altera a qualidade do antserrilhado de Texto e imagens
@@ -523,7 +526,9 @@ Module Module1
 		X1 = 125
 		Y1 = 22
 		Grafico.DrawLine(Pens.Red, X2, Y2, X1, Y1)
+		Fonte3.Dispose()
 		If ShowPeakLabels = False Then
+			Grafico.Dispose() : Fonte.Dispose()
 			Exit Sub
 		End If
 		For I = 1 To Nmax
@@ -554,16 +559,7 @@ Module Module1
 			Grafico.FillPath(Brushes.Red, GP)
 			GP.Dispose()
 		Next
-		Ch = "1234"
-		X1 = 20
-		Y1 = 45
-		GP = New GraphicsPath
-		GP.AddString(Ch, Form1.PictureBox1.Font.FontFamily, FontStyle.Regular, 13, New PointF(X1, Y1), formato) 'algumas despreocupações aqui com porquê usar 13...utilszar o mesmo que utilizar em LabelJ
-		M1 = New Matrix
-		M1.RotateAt(180, New PointF(X1, Y1))
-		GP.Transform(M1)
-		Grafico.FillPath(Brushes.Red, GP)
-		GP.Dispose()
+		Grafico.Dispose() : Fonte.Dispose()
 	End Sub
 
 	Sub PreparaExpSp()
@@ -660,6 +656,7 @@ Module Module1
 		' After the loop X1 is Width - 145, the leftmost legend circle, so the caption starts 20
 		' px left of it.
 		Grafico.DrawString(Ch, TeFonte, Brushes.Blue, X1 - 20, 0)
+		Grafico.Dispose() : TeFonte.Dispose()
 	End Sub
 
 	Sub SoMarcaMaximosExpSp()
@@ -689,8 +686,6 @@ Module Module1
 			Y1 = Y2 - 15 - stringSize.Height   'Altura somente
 			Grafico.DrawString(Ch, TeFonte, Brushes.Blue, X1, Y1, formato)	 'Bota na tela, com formato vertical
 		Next
-		Ch = "1234"
-		Grafico.DrawString(Ch, TeFonte, Brushes.Blue, Form1.PictureBox1.Width - 20, 10, formato)	 'Bota na tela, com formato vertical
 	End Sub
 
 

@@ -75,6 +75,7 @@ Module Module2
 
         SelectObject(HpDC, OldPen)
         DeleteObject(LPHpPen)
+        myGraphics.Dispose()
         '----------------------------------------------------------------------------
         'END
     End Sub
@@ -323,6 +324,7 @@ Module Module2
         DeleteObject(LPHpFont1Name)
         DeleteObject(LPHpFont2Name)
         SetTextColor(HpDC, epsi)
+        myGraphics.Dispose() : FontSinal.Dispose() : FontJ.Dispose()
 
     End Sub
     ''' <summary>
@@ -441,9 +443,6 @@ Module Module2
                 TextOut(HpDC, CInt(Xesquerdo - 14), CInt(Yesquerdo - 7), nomeHfont, Len(nomeHfont))
             End If
         Next
-        nomeHfont = "1234"
-        Xdireito = 5 + HorzAdd : Yapontap = 43 + VertAdd
-        TextOut(HpDC, CInt(Xdireito), CInt(Yapontap), nomeHfont, Len(nomeHfont))
 ed1:
         SelectObject(HpDC, OldPen)
         DeleteObject(LPHpPen)
@@ -551,8 +550,7 @@ ed1:
         Next
 
         'l.v8.7[
-        strMaxPos = "1234"
-        TextOut(HpDC, CInt(Form1.PictureBox1.Width - 10), CInt(10 + VertAdd), strMaxPos, Len(strMaxPos))
+        myGraphics.Dispose() : FontMaxPos.Dispose() : SFormat.Dispose()
 
         SelectObject(HpDC, LPHpOldPen)
         DeleteObject(LPHpPen)
@@ -690,7 +688,6 @@ ed1:
             ' on last.
             Call LinhaBaseAPI(pRet)
             Call DesenhaChavesAPI(pRet)
-            Call LabelJAPI(pRet)
             Call DesenhaHistogramaAPI(pRet)
             Call SoDesenhaExpSpAPI(pRet)
             Call SoMarcaMaximosExpSpAPI(pRet)
@@ -705,11 +702,8 @@ ed1:
         Dim LPHFile As Integer 'l.721()
         LPHFile = CloseEnhMetaFile(pRet)
 
-        ' Copy Metafile to the Clipboard
+        ' Copy Metafile to the Clipboard, which owns the handle from then on
         Form1.CopyClip(LPHFile)
-
-        ' Delete the Metafile
-        DeleteEnhMetaFile(LPHFile)
 
         ' Release the screen DC
         ReleaseDC(CType(Nothing, IntPtr), DC_Screen)

@@ -121,25 +121,16 @@ int EmptyClipboard(void)
     nclip = 0;
     return 1;
 }
-static int copy_emf(int hsrc)
-{
-    int h = alloc(EMF);
-    OBJECT *o = &objs[h - BASE], *src = get(hsrc, EMF);   /* after alloc: objs may have moved */
-    o->frame = src->frame; o->rec = src->rec; o->rec.text = NULL; o->rec.len = o->rec.cap = 0;
-    if (src->rec.text) { o->rec.text = strdup(src->rec.text); o->rec.len = o->rec.cap = src->rec.len; }
-    return h;
-}
 int SetClipboardData(int format, int hmem)
 {
-    int i, h;
+    int i;
     if (!get(hmem, EMF)) return 0;
     for (i = 0; i < nclip && clip_format[i] != format; i++) ;
     if (i < nclip) release(clip_emf[i]);
     else if (nclip < 16) nclip++;
     else return 0;
-    h = copy_emf(hmem);  /* the clipboard keeps its own copy, as Windows does */
-    clip_format[i] = format; clip_emf[i] = h;
-    return h;
+    clip_format[i] = format; clip_emf[i] = hmem;  /* the clipboard owns the handle now, as on Windows */
+    return hmem;
 }
 int IsClipboardFormatAvailable(int format)
 {

@@ -32,6 +32,12 @@ Public Class Form1Tests
                    Dim X As Integer = (F.PictureBox1.Width + 1) \ 2 + 500 - Tallest.Hpos + 1
                    Dim Y As Integer = F.PictureBox1.Height - 20 - CInt(200 * Tallest.Y)
                    Assert.Contains(Enumerable.Range(-2, 5).Select(Function(D) StartPicture.GetPixel(X, Y + D)), Function(C) C.R > 200 AndAlso C.G < 160 AndAlso C.B < 160)
+                   ' Nothing red left of the caption's underline, below the caption.
+                   For Px As Integer = 0 To 25
+                       For Py As Integer = 26 To 50
+                           Assert.NotEqual(Color.Red.ToArgb(), StartPicture.GetPixel(Px, Py).ToArgb())
+                       Next
+                   Next
                    Assert.Empty(StartCaptions)
                End Sub)
     End Sub
@@ -56,6 +62,10 @@ Public Class Form1Tests
                    Assert.Equal(3S, NLinTot)
                    Assert.Equal(New Single() {993, 1000, 1007}, Enumerable.Range(1, 3).Select(Function(I) LGeral(I).ChemShift).ToArray())
                    Assert.Equal(New Single() {0.25, 0.5, 0.25}, Enumerable.Range(1, 3).Select(Function(I) LGeral(I).Intens).ToArray())
+                   ' Two singlets at the same shift, the highest lines of the list, make one line.
+                   TypeSystem({"1000"}, {"1000"})
+                   Assert.Equal(1S, NLinTot)
+                   Assert.Equal(2.0F, LGeral(1).Intens)
                End Sub)
     End Sub
 

@@ -52,6 +52,7 @@ Public Class StandInTests
     <Fact>
     Public Sub Copy_WritesTheMetafileAndPutsItOnTheClipboard()
         UI.Run(Sub()
+                   TypeSystem({"1000", "7"})
                    EmptyClipboard()
                    If IO.File.Exists(FilNam) Then IO.File.Delete(FilNam)
                    F.ToolStripButton4.PerformClick()
@@ -61,7 +62,17 @@ Public Class StandInTests
                    ' Drawn 26 px lower, below the header band with the title.
                    Assert.Contains("LineTo 1 436 1042 436 pen=000000", Lines)
                    Assert.Contains(Lines, Function(L) L.EndsWith("text=" & F.LabelTitle.Text))
+                   ' The J labels once, and no text beside the program's own.
+                   Assert.Single(Lines, Function(L) L.EndsWith("text=J1 = 7 Hz"))
+                   Assert.DoesNotContain(Lines, Function(L) L.EndsWith("text=1234"))
                    Assert.Equal(1, IsClipboardFormatAvailable(CF_ENHMETAFILE))
+                   Dim Header As New ENHMETAHEADER
+                   Assert.NotEqual(0, GetEnhMetaFileHeader(GetClipboardData(CF_ENHMETAFILE), Len(Header), Header))
+                   ' With the splitting diagram hidden, no J label either.
+                   F.SplittingDiagramToolStripMenuItem.PerformClick()
+                   F.ToolStripButton4.PerformClick()
+                   F.SplittingDiagramToolStripMenuItem.PerformClick()
+                   Assert.DoesNotContain(IO.File.ReadAllLines(FilNam), Function(L) L.Contains("text=J1 = "))
                    F.EditToolStripMenuItem.PerformClick()
                    Assert.True(F.PasteToolStripMenuItem.Enabled)
                End Sub)
