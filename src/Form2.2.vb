@@ -27,7 +27,8 @@ Partial Public Class Form2
             Dim OK_Flag As String, Answer As Integer
             OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath & "\Examples"
 Try_Again:
-            OpenFileDialog1.ShowDialog()
+            ' Cancel leaves without loading.
+            If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then GoTo No_Open
             Label3.Text = OpenFileDialog1.SafeFileName
             ' Only a file named exactly 1r is accepted; the parameter files are looked up
             ' alongside it.

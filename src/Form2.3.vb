@@ -387,8 +387,9 @@ fim1:
 
         NInic = TMSprovNpont - RefWidth / 2
         NFin = TMSprovNpont + RefWidth / 2
-        ' The zoom is applied only if the window fits inside the data; otherwise nothing changes.
-        If NInic >= 0 And NFin <= NPont Then
+        ' The zoom is applied only if the window fits inside the data, from point 1 to NPont - 1
+        ' as the scroll bar's range needs; otherwise nothing changes.
+        If NInic >= 1 And NFin < NPont Then
             ' This is pixels per point inside the zoom window.
             NMultexp = PictureBox1.ClientRectangle.Width / (NFin - NInic)
             ScrollActive = False
@@ -439,7 +440,7 @@ fim1:
         Application.DoEvents()
         PicObDc = GetDC(PicOb.Handle)
         GrafMesmoWnd(PicObDc, 0, PicOb)
-        DeleteObject(PicObDc)
+        ReleaseDC(PicOb.Handle, PicObDc)
     End Sub
 
     ''' <summary>
@@ -449,7 +450,7 @@ fim1:
         Dim PicObDc As IntPtr
         PicObDc = GetDC(PicOb.Handle)
         GrafMesmoWnd(PicObDc, 0, PicOb)
-        DeleteObject(PicObDc)
+        ReleaseDC(PicOb.Handle, PicObDc)
     End Sub
 
 End Class

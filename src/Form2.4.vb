@@ -119,6 +119,8 @@ Partial Public Class Form2
         ' to right.
         XMult = PicOb.ClientRectangle.Width / ((XnmrHz(NInic) - XnmrHz(NFin)) / SFMeu)
 
+        SelectObject(HpDC, hPen0)
+        DeleteObject(hPen)
         hPen = CreatePen(0, 0, ColorTranslator.ToOle(Color.Black))
         SelectObject(HpDC, hPen)
 
@@ -151,6 +153,7 @@ Partial Public Class Form2
         S2 = ContPont
         If S2 <= 14 Then
 
+            SelectObject(HpDC, hFontAntes)
             DeleteObject(hFont) ' Libera memória
 
             FaceName = "Times New Roman"
@@ -187,6 +190,7 @@ Partial Public Class Form2
         S2 = ContPont
         If S2 <= 14 Then
 
+            SelectObject(HpDC, hFontAntes)
             DeleteObject(hFont) ' Libera memória
 
             FaceName = "Times New Roman"
@@ -216,6 +220,7 @@ Partial Public Class Form2
         S2 = ContPont
         If S2 <= 14 Then
 
+            SelectObject(HpDC, hFontAntes)
             DeleteObject(hFont) ' Libera memória
 
             FaceName = "Times New Roman"
@@ -341,7 +346,7 @@ Partial Public Class Form2
 
         End If
 
-        If Not ReadWithAcqus Then Exit Sub
+        If Not ReadWithAcqus Then G.Dispose() : Exit Sub
 
         FontOneMhz = New Font("Times New Roman", 9, FontStyle.Regular, GraphicsUnit.Point)
 
@@ -377,12 +382,11 @@ Partial Public Class Form2
             G.DrawString(S2, FontOneMhz, Brushes.Black, X1 - 2 - S1 * 3, Y1)
         Next ContPont
 
-        ' The finer fonts are created only when the previous loop ended at 14 or below; otherwise
-        ' they stay Nothing.
+        ' Each finer level, with its font, is drawn only when the previous loop ended at 14 or
+        ' below; a skipped level leaves ContPont above 14, so the finer ones are skipped too.
         Select Case ContPont
             Case Is <= 14
                 FontOneMhz01 = New Font("Times New Roman", 8)
-        End Select
 
         For ContPont = 0 To Int((XnmrHz(NInic) - XnmrHz(NFin)) / SFMeu * 10)
             XI = Int(((XnmrHz(NInic) / SFMeu - Fdelta01ST + ContPont / 10) * XMult))
@@ -399,11 +403,12 @@ Partial Public Class Form2
                 End If
             End If
         Next ContPont
+                FontOneMhz01.Dispose()
+        End Select
 
         Select Case ContPont
             Case Is <= 14
                 FontOneMhz001 = New Font("Times New Roman", 7)
-        End Select
 
         For ContPont = 0 To Int((XnmrHz(NInic) - XnmrHz(NFin)) / SFMeu * 100)
             XI = Int(((XnmrHz(NInic) / SFMeu - Fdelta001ST + ContPont / 100) * XMult))
@@ -419,11 +424,12 @@ Partial Public Class Form2
                 End If
             End If
         Next ContPont
+                FontOneMhz001.Dispose()
+        End Select
 
         Select Case ContPont
             Case Is <= 14
                 FontOneMhz0001 = New Font("Times New Roman", 6)
-        End Select
 
         For ContPont = 0 To Int((XnmrHz(NInic) - XnmrHz(NFin)) / SFMeu * 1000)
             XI = Int(((XnmrHz(NInic) / SFMeu - Fdelta0001ST + ContPont / 1000) * XMult))
@@ -440,6 +446,9 @@ Partial Public Class Form2
                 End If
             End If
         Next ContPont
+                FontOneMhz0001.Dispose()
+        End Select
+        G.Dispose() : FontOneMhz.Dispose()
 
         PictureBox1.Image = Pic1
         PictureBox1.Refresh()
@@ -533,9 +542,8 @@ Partial Public Class Form2
     End Sub
 
     Private Sub HScrollBar1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBar1.Scroll
-        Dim dif As Short
+        Dim dif As Integer
         If ScrollActive = False Then Exit Sub
-        ' A span above 32767 points overflows Short.
         dif = NFin - NInic
         ' This is the inverse of HScrollBar1.Value = NInic - 1 in Command12_Click.
         NInic = HScrollBar1.Value + 1

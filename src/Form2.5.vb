@@ -637,8 +637,8 @@ Partial Public Class Form2
             NFin = N1
         End If
 
-        ' Clamps to NPont - 1, one short of the last point.
-        If NFin > NPont Then NFin = NPont - 1
+        ' Clamps to NPont - 1, one short of the last point, so the scroll bar's range holds NInic - 1.
+        If NFin >= NPont Then NFin = NPont - 1
         If NInic < 1 Then NInic = 1
 
 

@@ -89,16 +89,18 @@ Partial Public Class Form2
         'Copy the metafile to the clipboard, supplying owner window handle.
         'Note: Handle of owner window is needed so clipboard can be cleared
         'when program terminates.
-        OpenClipboard(Me.Handle)
-        ' EmptyClipboard makes this window the clipboard owner; SetClipboardData needs that.
-        EmptyClipboard()
+        If hEmf <> 0 Then
+            OpenClipboard(Me.Handle)
+            ' EmptyClipboard makes this window the clipboard owner; SetClipboardData needs that.
+            EmptyClipboard()
 
-        ' Format 14 is CF_ENHMETAFILE.
-        hNewEMF = SetClipboardData(14, hEmf)
-        Ret = CloseClipboard()
+            ' Format 14 is CF_ENHMETAFILE.
+            hNewEMF = SetClipboardData(14, hEmf)
+            Ret = CloseClipboard()
+        End If
 
-        'The metafile is no longer needed, now that it is on the clipboard.
-        DeleteEnhMetaFile(hEmf)
+        'Once on the clipboard the metafile belongs to the system; only one it refused is deleted here.
+        If hNewEMF = IntPtr.Zero Then DeleteEnhMetaFile(hEmf)
 
         'Frees the display context acquired by the GetDC function.
         ReleaseDC(0, DC)

@@ -44,7 +44,7 @@ Module Bruker
     End Function
 
     ''' <summary>Form2's File > Open as a user does it: Dialog3's options, then the file dialog.</summary>
-    Public Sub OpenInForm2(ByVal File As String, Optional ByVal Auto As Boolean = False)
+    Public Sub OpenInForm2(ByVal File As String, Optional ByVal Auto As Boolean = False, Optional ByVal Choice As DialogResult = DialogResult.OK)
         Dim F2 As CalmeVio.Form2 = CalmeVio.My.MyProject.Forms.Form2
         F2.Show()
         F2.OpenFileDialog1.FileName = File
@@ -54,7 +54,11 @@ Module Bruker
                                Dialog.CheckBox1.Checked = Auto
                                Dialog.OK_Button.PerformClick()
                            End Sub)
-        UI.Replies.Enqueue(Sub(D) D.DialogResult = DialogResult.OK)
+        ' Mono's file dialog answers OK only through its Open button.
+        UI.Replies.Enqueue(Sub(D)
+                               If Choice <> DialogResult.OK Then D.DialogResult = Choice : Return
+                               D.Controls.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "Open").PerformClick()
+                           End Sub)
         F2.OpenToolStripMenuItem.PerformClick()
     End Sub
 End Module

@@ -21,6 +21,10 @@ Public Class Form2Tests
                        Assert.Equal(Bruker.Hz(Bruker.Points), XnmrHz(Bruker.Points), 6)
                        Assert.True(F2.ToolStripMenuItem1.Enabled)
                    Next
+                   ' The ppm axis has its whole and tenth ticks, not a band of finer ones.
+                   Dim Plot As Bitmap = CType(F2.PictureBox1.Image, Bitmap)
+                   Dim Axis As Integer = Enumerable.Range(0, Plot.Height).First(Function(Y) Plot.GetPixel(5, Y).ToArgb() = Color.Blue.ToArgb())
+                   Assert.InRange(Enumerable.Range(0, Plot.Width).Count(Function(X) Plot.GetPixel(X, Axis + 1).ToArgb() = Color.Black.ToArgb()), 10, Plot.Width \ 2)
                    Assert.Equal(New String() {"Open Experimental Spectrum", "Open", "Open Experimental Spectrum", "Open"}, UI.Captions.ToArray())
                End Sub)
     End Sub
@@ -68,6 +72,24 @@ Public Class Form2Tests
                    Fire(F2.Label11, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                    Assert.Equal(1.94 * Bruker.SFO1, XnmrHz(Peak), 3)
                    Assert.Equal("Reference: CHD2CN (1.94 ppm)", F2.Label5.Text)
+                   Assert.Equal(New String() {"Open Experimental Spectrum", "Open", "Reference", "Find Reference"}, UI.Captions.ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Reference_WindowStartingAtPointZero_LeavesTheViewAlone()
+        UI.Run(Sub()
+                   ' 0 ppm is looked for at point 1842, so 8.407 ppm lands on point 120, half the
+                   ' 240-point window from the start.
+                   OpenInForm2(Bruker.Make(Bruker.Folder("edge"), False))
+                   UI.Replies.Enqueue(Sub(D)
+                                          Dim Dialog = CType(D, RefDialog)
+                                          Dialog.RadioButton2.Checked = True
+                                          Dialog.TextBox1.Text = "8.407"
+                                          Dialog.OK_Button.PerformClick()
+                                      End Sub)
+                   F2.ReferenceToolStripMenuItem.PerformClick()
+                   Assert.False(F2.HScrollBar1.Enabled)
                    Assert.Equal(New String() {"Open Experimental Spectrum", "Open", "Reference", "Find Reference"}, UI.Captions.ToArray())
                End Sub)
     End Sub
@@ -146,8 +168,13 @@ Public Class Form2Tests
                    F2.Command13.PerformClick()
                    F2.Command3.PerformClick()
                    Assert.False(F2.HScrollBar1.Enabled)
-                   ' Drag over the plot, then click the overlay: Expand.
+                   ' Drag over the plot, then click the overlay: Expand. Under seven points the full view stays.
                    Dim Width As Integer = F2.PictureBox1.ClientRectangle.Width
+                   Fire(F2.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, Width \ 4, 100, 0))
+                   Fire(F2.PictureBox1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, Width \ 4 + 2, 100, 0))
+                   Fire(CalmeVio.My.MyProject.Forms.Form3, "OnClick", EventArgs.Empty)
+                   Assert.Equal(0, F2.HScrollBar1.Value)
+                   F2.Command3.PerformClick()
                    Fire(F2.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, Width \ 4, 100, 0))
                    Fire(F2.PictureBox1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, Width \ 2, 100, 0))
                    Assert.True(F2.Button4.Enabled)
@@ -156,6 +183,14 @@ Public Class Form2Tests
                    Dim PerPixel As Double = Width / (Bruker.Points - 1)
                    Assert.Equal(CInt((Width \ 4) / PerPixel + 1) - 1, F2.HScrollBar1.Value)
                    Assert.True(F2.HScrollBar1.Enabled)
+                   ' A zoomed view wider than 32767 points scrolls.
+                   Dim Big As String = Bruker.Make(Bruker.Folder("zoom"), False)
+                   IO.File.WriteAllBytes(Big, Enumerable.Range(0, 45000).SelectMany(Function(I) BitConverter.GetBytes(Bruker.Intensity(1 + I Mod Bruker.Points))).ToArray())
+                   OpenInForm2(Big)
+                   F2.Command12.PerformClick()
+                   F2.HScrollBar1.Value = 100
+                   Fire(F2.HScrollBar1, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 100))
+                   Assert.Equal(100, F2.HScrollBar1.Value)
                End Sub)
     End Sub
 
@@ -201,6 +236,11 @@ Public Class Form2Tests
                    OpenInForm2(Bruker.Make(Bruker.Folder("refuse"), False, WithAcqus:=False))
                    Assert.Equal("Error!", UI.Captions.Last())
                    Assert.Equal("Little endian", F2.Label13.Text)
+                   ' Cancel in the file dialog loads nothing, not even the file chosen before.
+                   OpenInForm2(Bruker.Make(Bruker.Folder("refuse"), False), Choice:=DialogResult.Cancel)
+                   Assert.Equal("Open", UI.Captions.Last())
+                   Assert.True(NotOpen)
+                   NotOpen = False
                End Sub)
     End Sub
 End Class

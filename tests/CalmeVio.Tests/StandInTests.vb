@@ -104,6 +104,8 @@ Public Class StandInTests
                    Assert.Contains(Lines, Function(L) L.EndsWith("text=Reference: None"))
                    Assert.Contains(Lines, Function(L) L.EndsWith("text=sample"))
                    Assert.Equal(1, IsClipboardFormatAvailable(CF_ENHMETAFILE))
+                   Dim Header As New ENHMETAHEADER
+                   Assert.NotEqual(0, GetEnhMetaFileHeader(GetClipboardData(CF_ENHMETAFILE), Len(Header), Header))
                End Sub)
     End Sub
 
