@@ -400,7 +400,7 @@ ErrorHandler:
             ' rclFrame is in hundredths of a millimetre, the same unit CreateEnhMetaFile expects
             ' for its reference rectangle. The pasted picture is replayed into a new metafile
             ' recorded to FilNam3, which Button5 later reloads.
-            Module1.SetRect(rectAreaClip, Mylpemh.rclFrame.Left_Renamed, Mylpemh.rclFrame.Top, Mylpemh.rclFrame.Right_Renamed, Mylpemh.rclFrame.Bottom)
+            Module1.SetRect(rectAreaClip, Mylpemh.rclFrame.Left, Mylpemh.rclFrame.Top, Mylpemh.rclFrame.Right, Mylpemh.rclFrame.Bottom)
             ' The screen DC is the reference device for the new metafile. It is released only
             ' after the metafile is closed.
             hmdc = GetDC(0)
@@ -409,8 +409,8 @@ ErrorHandler:
                 ' Map mode 8 is MM_ANISOTROPIC. The window and viewport extents set next only take
                 ' effect in this mode (or the isotropic one), so this call has to come first.
                 Module1.SetMapMode(hMF, 8)
-                Module2.SetWindowExtEx(hMF, rectAreaClip.Right_Renamed - rectAreaClip.Left_Renamed, rectAreaClip.Bottom - rectAreaClip.Top, CType(Nothing, Size))
-                Module2.SetViewportExtEx(hMF, Mylpemh.rclBounds.Right_Renamed - Mylpemh.rclBounds.Left_Renamed, Mylpemh.rclBounds.Bottom - Mylpemh.rclBounds.Top, CType(Nothing, Size))
+                Module2.SetWindowExtEx(hMF, rectAreaClip.Right - rectAreaClip.Left, rectAreaClip.Bottom - rectAreaClip.Top, CType(Nothing, Size))
+                Module2.SetViewportExtEx(hMF, Mylpemh.rclBounds.Right - Mylpemh.rclBounds.Left, Mylpemh.rclBounds.Bottom - Mylpemh.rclBounds.Top, CType(Nothing, Size))
                 Module1.PlayEnhMetaFile(hMF, HandleFil, rectAreaClip)
             Else
                 MsgBox("NECA DE PITIBIRIBA")

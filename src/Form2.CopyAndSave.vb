@@ -113,9 +113,9 @@ Partial Public Class Form2
     ''' Draws the chart frame, a separator line and a three pixel shadow into the metafile, then
     ''' writes the axis labels with GDI fonts.
     ''' </summary>
-    Sub Moldura(ByRef Handle_Renamed As Integer)
+    Sub Moldura(ByRef HpDC As Integer)
 
-        Dim hPen_Renamed, hOPen, ret As Integer 'Conta refrencias a Pen ( Para desaloca-la )
+        Dim hPen, hOPen, ret As Integer 'Conta refrencias a Pen ( Para desaloca-la )
         Dim QSX As POINTAPI
 
 
@@ -144,49 +144,49 @@ Partial Public Class Form2
         TopTex2 = Panel3.ClientRectangle.Height
 
 
-        hPen_Renamed = CreatePen(0, 0, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
+        hPen = CreatePen(0, 0, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
 
         'seleciono as configuracoes da caneta: Linha continua, 0 px , preta
 
-        'limpo o canal 1 : Handle_Renamed, seleciono a caneta
-        hOPen = SelectObject(Handle_Renamed, hPen_Renamed)
-        MoveToEx(Handle_Renamed, 0, 0, QSX)
+        'limpo o canal 1 : HpDC, seleciono a caneta
+        hOPen = SelectObject(HpDC, hPen)
+        MoveToEx(HpDC, 0, 0, QSX)
 
-        LineTo(Handle_Renamed, LimAlfa, 0)
-        LineTo(Handle_Renamed, LimAlfa, PontoFinalY)
-        LineTo(Handle_Renamed, 0, PontoFinalY)
-        LineTo(Handle_Renamed, 0, 0)
+        LineTo(HpDC, LimAlfa, 0)
+        LineTo(HpDC, LimAlfa, PontoFinalY)
+        LineTo(HpDC, 0, PontoFinalY)
+        LineTo(HpDC, 0, 0)
 
-        MoveToEx(Handle_Renamed, 0, TopTex2, QSX)
+        MoveToEx(HpDC, 0, TopTex2, QSX)
 
-        LineTo(Handle_Renamed, LimAlfa, TopTex2)
+        LineTo(HpDC, LimAlfa, TopTex2)
 
         ' The shadow lines are offset 1 to 3 px right and down. MetaFileCreationSpec sizes the
         ' frame to include them.
-        MoveToEx(Handle_Renamed, 1, PontoFinalY + 1, QSX)
+        MoveToEx(HpDC, 1, PontoFinalY + 1, QSX)
 
-        LineTo(Handle_Renamed, LimAlfa + 1, PontoFinalY + 1) 'desenho aqui!
-        LineTo(Handle_Renamed, LimAlfa + 1, 1) 'desenho aqui!
+        LineTo(HpDC, LimAlfa + 1, PontoFinalY + 1) 'desenho aqui!
+        LineTo(HpDC, LimAlfa + 1, 1) 'desenho aqui!
 
-        LineTo(Handle_Renamed, LimAlfa + 2, 2)
-        LineTo(Handle_Renamed, LimAlfa + 2, PontoFinalY + 2)
-        LineTo(Handle_Renamed, 2, PontoFinalY + 2)
+        LineTo(HpDC, LimAlfa + 2, 2)
+        LineTo(HpDC, LimAlfa + 2, PontoFinalY + 2)
+        LineTo(HpDC, 2, PontoFinalY + 2)
 
-        LineTo(Handle_Renamed, 3, PontoFinalY + 3)
-        LineTo(Handle_Renamed, LimAlfa + 2, PontoFinalY + 3)
+        LineTo(HpDC, 3, PontoFinalY + 3)
+        LineTo(HpDC, LimAlfa + 2, PontoFinalY + 3)
 
         ' The old pen is selected back first, because a GDI object must not be deleted while it is
         ' selected.
-        ret = SelectObject(Handle_Renamed, hOPen)
+        ret = SelectObject(HpDC, hOPen)
 
-        ret = DeleteObject(hPen_Renamed)
+        ret = DeleteObject(hPen)
 
 
         ' In the Symbol font "d" shows as the Greek delta, giving the label "δ (ppm)". A negative
         ' height sets the character height.
         hFont1 = CreateFont(-12, 0, 0, 0, 400, 0, 0, 0, 0, 0, 0, 0, 0, "Symbol")
 
-        hOFont = SelectObject(Handle_Renamed, hFont1)
+        hOFont = SelectObject(HpDC, hFont1)
 
         msg = "d"
         ' The label's position is shifted into chart coordinates by subtracting PictureBox2.Left.
@@ -194,16 +194,16 @@ Partial Public Class Form2
 
         PontoInicY = Label16.Top + 5
 
-        TextOut(Handle_Renamed, PontoInicX, PontoInicY, msg, Len(msg))
+        TextOut(HpDC, PontoInicX, PontoInicY, msg, Len(msg))
 
         hFont = CreateFont(-12, 0, 0, 0, 400, 0, 0, 0, 0, 0, 0, 0, 0, "Times New Roman")
 
-        ret = SelectObject(Handle_Renamed, hFont)
+        ret = SelectObject(HpDC, hFont)
 
         msg = "(ppm)"
 
         ' 10 px to the right of the delta, in the same row.
-        TextOut(Handle_Renamed, PontoInicX + 10, PontoInicY, msg, Len(msg))
+        TextOut(HpDC, PontoInicX + 10, PontoInicY, msg, Len(msg))
 
 
         msg = Label5.Text
@@ -212,11 +212,11 @@ Partial Public Class Form2
 
         PontoInicY = Label5.Top
 
-        TextOut(Handle_Renamed, PontoInicX, PontoInicY, msg, Len(msg))
+        TextOut(HpDC, PontoInicX, PontoInicY, msg, Len(msg))
 
         hFont2 = CreateFont(-13, 0, 0, 0, 900, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
 
-        ret = SelectObject(Handle_Renamed, hFont2)
+        ret = SelectObject(HpDC, hFont2)
 
         msg = Label10.Text
 
@@ -224,11 +224,11 @@ Partial Public Class Form2
 
         PontoInicY = Label10.Top
 
-        TextOut(Handle_Renamed, PontoInicX, PontoInicY, msg, Len(msg))
+        TextOut(HpDC, PontoInicX, PontoInicY, msg, Len(msg))
 
         ' All three fonts are created by this method. The original font is restored before they
         ' are deleted.
-        ret = SelectObject(Handle_Renamed, hOFont)   ' selects old font
+        ret = SelectObject(HpDC, hOFont)   ' selects old font
 
         ret = DeleteObject(hFont)
         ret = DeleteObject(hFont1)

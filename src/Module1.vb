@@ -86,15 +86,15 @@ Module Module1
 	''' renaming fields is harmless, reordering is not.
 	''' </summary>
 	Public Structure RECT
-		Dim Left_Renamed As Integer
+		Dim Left As Integer
 		Dim Top As Integer
-		Dim Right_Renamed As Integer
+		Dim Right As Integer
 		Dim Bottom As Integer
 	End Structure
 	Public Structure RECTL
-		Dim Left_Renamed As Integer
+		Dim Left As Integer
 		Dim Top As Integer
-		Dim Right_Renamed As Integer
+		Dim Right As Integer
 		Dim Bottom As Integer
 	End Structure
 	Public Structure SIZEL
