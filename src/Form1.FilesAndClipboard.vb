@@ -343,9 +343,8 @@ ErrorHandler:
 
     Private Sub EditToolStripMenuItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles EditToolStripMenuItem.Click
         Dim Formato As Integer
-        ' Format 14 is CF_ENHMETAFILE. Paste is enabled only while an enhanced metafile is on the
-        ' clipboard.
-        Formato = IsClipboardFormatAvailable(14)
+        ' Paste is enabled only while an enhanced metafile is on the clipboard.
+        Formato = IsClipboardFormatAvailable(CF_ENHMETAFILE)
         If Formato = 0 Then
             PasteToolStripMenuItem.Enabled = False
         Else
@@ -355,7 +354,7 @@ ErrorHandler:
     End Sub
     Private Sub PasteToolStripMenuItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PasteToolStripMenuItem.Click
         Dim Formato As Integer
-        Formato = IsClipboardFormatAvailable(14)
+        Formato = IsClipboardFormatAvailable(CF_ENHMETAFILE)
 
         If Formato = 0 Then
             MsgBox("There is no metafile picture in the clipboard!", MsgBoxStyle.Critical, "No Picture!")
@@ -370,7 +369,7 @@ ErrorHandler:
             ' The clipboard has to be open for GetClipboardData to succeed. The handle is read and
             ' its header copied before CloseClipboard, while it is still valid.
             hWnd = OpenClipboard(Me.Handle)
-            Chand = GetClipboardData(14)
+            Chand = GetClipboardData(CF_ENHMETAFILE)
             ' Passing False means GDI+ will not delete the handle when the Metafile is disposed.
             ' The clipboard still owns that handle.
             mF = New System.Drawing.Imaging.Metafile(Chand, False)
@@ -474,7 +473,7 @@ ErrorHandler:
         ' SetClipboardData accepts hMDC, the system owns the handle, so the caller must not delete
         ' it.
         Clipped = EmptyClipboard()
-        ClippedHandle = SetClipboardData(14, hMDC)
+        ClippedHandle = SetClipboardData(CF_ENHMETAFILE, hMDC)
         Dim Retorno As Integer
         Retorno = CloseClipboard()
     End Sub

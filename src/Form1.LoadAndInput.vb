@@ -268,7 +268,7 @@ NaoMostra:
 
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
         ' Fields are committed only when Enter is pressed.
-        If Asc(e.KeyChar) = 13 Then TextBox1_KeyPress13()
+        If Asc(e.KeyChar) = Keys.Return Then TextBox1_KeyPress13()
     End Sub
     Sub TextBox1_KeyPress13()
         Dim ControlItem As Object
@@ -378,16 +378,16 @@ NaoMostra:
     End Sub
 
     Private Sub TextBox2_1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2_1.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBox2_KeyPress(1)
+        If Asc(e.KeyChar) = Keys.Return Then TextBox2_KeyPress(1)
     End Sub
     Private Sub TextBox2_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2_2.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBox2_KeyPress(2)
+        If Asc(e.KeyChar) = Keys.Return Then TextBox2_KeyPress(2)
     End Sub
     Private Sub TextBox2_3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2_3.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBox2_KeyPress(3)
+        If Asc(e.KeyChar) = Keys.Return Then TextBox2_KeyPress(3)
     End Sub
     Private Sub TextBox2_4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2_4.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBox2_KeyPress(4)
+        If Asc(e.KeyChar) = Keys.Return Then TextBox2_KeyPress(4)
     End Sub
 
     Private Sub TextBox3_KeyPress(ByVal Index As Short)
@@ -459,16 +459,16 @@ NaoMostra:
     End Sub
 
     Private Sub TextBox3_1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3_1.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBox3_KeyPress(1)
+        If Asc(e.KeyChar) = Keys.Return Then TextBox3_KeyPress(1)
     End Sub
     Private Sub TextBox3_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3_2.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBox3_KeyPress(2)
+        If Asc(e.KeyChar) = Keys.Return Then TextBox3_KeyPress(2)
     End Sub
     Private Sub TextBox3_3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3_3.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBox3_KeyPress(3)
+        If Asc(e.KeyChar) = Keys.Return Then TextBox3_KeyPress(3)
     End Sub
     Private Sub TextBox3_4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3_4.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBox3_KeyPress(4)
+        If Asc(e.KeyChar) = Keys.Return Then TextBox3_KeyPress(4)
     End Sub
 
     Private Sub TextBoxJ_KeyPress(ByVal IndexH As Short, ByVal IndexJ As Short)
@@ -516,72 +516,72 @@ NaoMostra:
     End Sub
 
     Private Sub TextBoxJ1_1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ1_1.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(1, 1)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(1, 1)
     End Sub
     Private Sub TextBoxJ1_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ1_2.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(1, 2)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(1, 2)
     End Sub
     Private Sub TextBoxJ1_3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ1_3.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(1, 3)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(1, 3)
     End Sub
     Private Sub TextBoxJ1_4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ1_4.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(1, 4)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(1, 4)
     End Sub
     Private Sub TextBoxJ1_5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ1_5.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(1, 5)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(1, 5)
     End Sub
     Private Sub TextBoxJ1_6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ1_6.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(1, 6)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(1, 6)
     End Sub
     Private Sub TextBoxJ1_7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ1_7.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(1, 7)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(1, 7)
     End Sub
     Private Sub TextBoxJ1_8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ1_8.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(1, 8)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(1, 8)
     End Sub
     Private Sub TextBoxJ1_9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ1_9.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(1, 9)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(1, 9)
     End Sub
     Private Sub TextBoxJ1_10_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ1_10.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(1, 10)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(1, 10)
     End Sub
 
     Private Sub TextBoxJ2_1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ2_1.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(2, 1)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(2, 1)
     End Sub
     Private Sub TextBoxJ2_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ2_2.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(2, 2)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(2, 2)
     End Sub
     Private Sub TextBoxJ2_3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ2_3.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(2, 3)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(2, 3)
     End Sub
     Private Sub TextBoxJ2_4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ2_4.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(2, 4)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(2, 4)
     End Sub
     Private Sub TextBoxJ2_5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ2_5.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(2, 5)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(2, 5)
     End Sub
     Private Sub TextBoxJ2_6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ2_6.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(2, 6)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(2, 6)
     End Sub
     Private Sub TextBoxJ2_7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ2_7.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(2, 7)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(2, 7)
     End Sub
     Private Sub TextBoxJ2_8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ2_8.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(2, 8)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(2, 8)
     End Sub
     Private Sub TextBoxJ2_9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ2_9.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(2, 9)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(2, 9)
     End Sub
     Private Sub TextBoxJ2_10_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ2_10.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(2, 10)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(2, 10)
     End Sub
 
     Private Sub TextBoxJ3_1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ3_1.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(3, 1)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(3, 1)
     End Sub
     Private Sub TextBoxJ3_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ3_2.KeyPress
-        If Asc(e.KeyChar) = 13 Then TextBoxJ_KeyPress(3, 2)
+        If Asc(e.KeyChar) = Keys.Return Then TextBoxJ_KeyPress(3, 2)
     End Sub
 
 End Class

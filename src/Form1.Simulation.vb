@@ -2,50 +2,50 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub TextBoxJ3_3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ3_3.KeyPress
-        ' Only the Enter key (carriage return, &HD) commits the value, so the box is read once per
-        ' entry rather than on every keystroke.
-        If Asc(e.KeyChar) = &HD Then
+        ' Only the Enter key commits the value, so the box is read once per entry rather than on
+        ' every keystroke.
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(3, 3)
         End If
     End Sub
    
     Private Sub TextBoxJ3_4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ3_4.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(3, 4)
         End If
     End Sub
     Private Sub TextBoxJ3_5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ3_5.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(3, 5)
         End If
     End Sub
    
     Private Sub TextBoxJ3_6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ3_6.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(3, 6)
         End If
     End Sub
    
     Private Sub TextBoxJ3_7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ3_7.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(3, 7)
         End If
     End Sub
    
     Private Sub TextBoxJ3_8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ3_8.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(3, 8)
         End If
     End Sub
    
     Private Sub TextBoxJ3_9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ3_9.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(3, 9)
         End If
     End Sub
    
     Private Sub TextBoxJ3_10_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ3_10.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(3, 10)
         End If
     End Sub
@@ -54,55 +54,55 @@ Partial Public Class Form1
     ''' the second is the position in its coupling list.
     ''' </summary>
     Private Sub TextBoxJ4_1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ4_1.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(4, 1)
         End If
     End Sub
    
     Private Sub TextBoxJ4_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ4_2.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(4, 2)
         End If
     End Sub
    
     Private Sub TextBoxJ4_3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ4_3.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(4, 3)
         End If
     End Sub
 
     Private Sub TextBoxJ4_4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ4_4.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(4, 4)
         End If
     End Sub
     Private Sub TextBoxJ4_5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ4_5.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(4, 5)
         End If
     End Sub
     Private Sub TextBoxJ4_6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ4_6.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(4, 6)
         End If
     End Sub
     Private Sub TextBoxJ4_7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ4_7.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(4, 7)
         End If
     End Sub
     Private Sub TextBoxJ4_8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ4_8.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(4, 8)
         End If
     End Sub
     Private Sub TextBoxJ4_9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ4_9.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(4, 9)
         End If
     End Sub
     Private Sub TextBoxJ4_10_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxJ4_10.KeyPress
-        If Asc(e.KeyChar) = &HD Then
+        If Asc(e.KeyChar) = Keys.Return Then
             Call TextBoxJ_KeyPress(4, 10)
         End If
     End Sub
@@ -314,8 +314,8 @@ Partial Public Class Form1
         TextString = "hFontSim"
         X = 50
         Y = 50
-        ' Mode 1 is TRANSPARENT, so the text does not paint a background box over the picture.
-        SetBkMode(DC, 1)
+        ' The text does not paint a background box over the picture.
+        SetBkMode(DC, TRANSPARENT)
         TextOut(DC, X, Y, TextString, Len(TextString))
         X = 50
         Y = 120
@@ -372,7 +372,7 @@ Partial Public Class Form1
         TextString = "1234"
         X = 50
         Y = 30
-        SetBkMode(DC, 1)
+        SetBkMode(DC, TRANSPARENT)
         TextOut(DC, X, Y, TextString, Len(TextString))
         SetTextColor(DC, i)
         SelectObject(DC, PhFont)
@@ -391,8 +391,7 @@ Partial Public Class Form1
         ' which the system owns once SetClipboardData accepts it.
         Call EmptyClipboard()
         DC = GetEnhMetaFile(FilNam)
-        ' Clipboard format 14 is CF_ENHMETAFILE.
-        Call SetClipboardData(14, DC)
+        Call SetClipboardData(CF_ENHMETAFILE, DC)
         Call CloseClipboard()
     End Sub
     
@@ -430,7 +429,7 @@ Partial Public Class Form1
         ColorText = ColorTranslator.ToWin32(Color.Red)
         B = SetTextColor(DC, ColorText)
         'To set background mode(text background) 
-        SetBkMode(DC, 1)
+        SetBkMode(DC, TRANSPARENT)
         'To print the text on context 
         Y = PictureBox3.Height
         TextOut(DC, 0, Y, outputString, Len(outputString))

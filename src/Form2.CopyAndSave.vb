@@ -94,8 +94,7 @@ Partial Public Class Form2
             ' EmptyClipboard makes this window the clipboard owner; SetClipboardData needs that.
             EmptyClipboard()
 
-            ' Format 14 is CF_ENHMETAFILE.
-            hNewEMF = SetClipboardData(14, hEmf)
+            hNewEMF = SetClipboardData(CF_ENHMETAFILE, hEmf)
             Ret = CloseClipboard()
         End If
 
@@ -144,7 +143,7 @@ Partial Public Class Form2
         TopTex2 = Panel3.ClientRectangle.Height
 
 
-        hPen = CreatePen(0, 0, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
+        hPen = CreatePen(PS_SOLID, 0, System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black))
 
         'seleciono as configuracoes da caneta: Linha continua, 0 px , preta
 

@@ -32,10 +32,10 @@ Partial Public Class Form2
         Dim XIgraf As Integer
         Dim YIgraf As Integer
 
-        hPen = CreatePen(0, 0, ColorTranslator.ToOle(Color.Black))
+        hPen = CreatePen(PS_SOLID, 0, ColorTranslator.ToOle(Color.Black))
         hPen0 = SelectObject(HpDC, hPen)
-        ' Mode 1 is TRANSPARENT, so text drawn later leaves its background unfilled.
-        SetBkMode(HpDC, 1)
+        ' Text drawn later leaves its background unfilled.
+        SetBkMode(HpDC, TRANSPARENT)
 
         ' Screen y grows downward, so larger values are drawn higher: BaseLine 200, Ygraf 10 and
         ' Ymultexp 5 give y = 150.
@@ -93,7 +93,7 @@ Partial Public Class Form2
 
         If Not ReadWithAcqus Then Exit Sub
 
-        hPen = CreatePen(0, 0, ColorTranslator.ToOle(Color.Blue))
+        hPen = CreatePen(PS_SOLID, 0, ColorTranslator.ToOle(Color.Blue))
         hPen0 = SelectObject(HpDC, hPen)
 
         FaceName = "Times New Roman"
@@ -121,7 +121,7 @@ Partial Public Class Form2
 
         SelectObject(HpDC, hPen0)
         DeleteObject(hPen)
-        hPen = CreatePen(0, 0, ColorTranslator.ToOle(Color.Black))
+        hPen = CreatePen(PS_SOLID, 0, ColorTranslator.ToOle(Color.Black))
         SelectObject(HpDC, hPen)
 
         ' The scale falls from left to right, so the whole value FdeltaST lies right of the left
