@@ -13,14 +13,14 @@ Module Module2
     End Structure
     Public DCPicture As IntPtr
 
-    Public Declare Function CreatePen Lib "gdi32" (ByVal nPenStyle As Integer, ByVal nWidth As Integer, ByVal crColor As Integer) As Integer 'l.pw - criar lápis
+    Public Declare Function CreatePen Lib "gdi32" (ByVal nPenStyle As Integer, ByVal nWidth As Integer, ByVal crColor As Integer) As Integer 'criar lápis
     Public Declare Function CreateFont Lib "gdi32" _
           Alias "CreateFontA" (ByVal H As Integer, ByVal W As Integer, ByVal E As Integer, ByVal O As Integer, ByVal p4 As Integer, ByVal I As Integer, ByVal u As Integer, ByVal S As Integer, ByVal C As Integer, ByVal OP As Integer, ByVal CP As Integer, ByVal Q As Integer, ByVal PAF As Integer, ByVal F As String) As Integer
     Public Declare Function SelectObject Lib "gdi32" (ByVal hdc As IntPtr, ByVal hObject As IntPtr) As Integer
     Public Declare Function SetTextColor Lib "gdi32" (ByVal hdc As IntPtr, ByVal crColor As Integer) As Integer
     Public Declare Function DeleteObject Lib "gdi32" (ByVal hObject As IntPtr) As Integer
     Public Declare Function GetDC Lib "user32" (ByVal hwnd As IntPtr) As IntPtr
-    Public Declare Function CreateCompatibleDC Lib "gdi32" (ByVal hdc As IntPtr) As IntPtr 'l.v8.70
+    Public Declare Function CreateCompatibleDC Lib "gdi32" (ByVal hdc As IntPtr) As IntPtr
     Public Declare Function SetBkMode Lib "gdi32" (ByVal hdc As IntPtr, ByVal nBkMode As Integer) As Integer
     Public Declare Function TextOut Lib "gdi32" Alias "TextOutA" (ByVal hdc As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal lpString As String, ByVal nCount As Integer) As Integer
     'Draw Other API
@@ -44,7 +44,7 @@ Module Module2
     ''' Draws the baseline 20 px above the bottom. On screen it first clears Pic1 to AliceBlue and
     ''' resets the copy offsets to zero, so it must run before the other routines.
     ''' </summary>
-    Public Sub LinhaBaseAPI(ByVal HpDC As IntPtr) 'l.v7.10
+    Public Sub LinhaBaseAPI(ByVal HpDC As IntPtr)
         Dim myGraphics As Graphics = Graphics.FromImage(Pic1)
         If Not Copiando Then
             myGraphics.Clear(Color.AliceBlue)
@@ -84,7 +84,7 @@ Module Module2
     ''' per coupling. Pen, font and text colour are restored before returning, while the background
     ''' mode is left TRANSPARENT.
     ''' </summary>
-    Public Sub DesenhaChavesAPI(ByVal HpDC As IntPtr) 'l.v6.00 'í.v7.10
+    Public Sub DesenhaChavesAPI(ByVal HpDC As IntPtr)
         Dim i As Short
         Dim PtForV3 As POINTAPI
 
@@ -101,13 +101,11 @@ Module Module2
         LPHpPen = CreatePen(PS_SOLID, 0, CorPen)
         OldPen = SelectObject(HpDC, LPHpPen)
 
-        '      l.v8.7()
         nomeHfont = "API Drawing Mode"
         ' A negative height asks for a character height of 13 logical units rather than a cell
         ' height.
         LPHpFontname = CreateFont(-13, 0, 0, 0, 500, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
         LPHpOldFont = SelectObject(HpDC, LPHpFontname)
-        'l.v8.70
         CorTexto = System.Drawing.ColorTranslator.ToWin32(Color.Red)
         ' epsi keeps the colour that was set before this routine, and that colour is restored at
         ' the end.
@@ -180,7 +178,6 @@ Module Module2
         SelectObject(HpDC, LPHpOldFont)
         DeleteObject(LPHpFontname)
         SetTextColor(HpDC, epsi)
-        'l.v8.7[
         If ShowLabelJ Then LabelJAPI(HpDC)
     End Sub
     ''' <summary>
@@ -188,7 +185,7 @@ Module Module2
     ''' left of the left branch, 4 puts it right of the rightmost branch, and any other value
     ''' centres it under the main bar in the small font.
     ''' </summary>
-    Public Sub LabelJAPI(ByVal HpDC As IntPtr) 'l.v7.10
+    Public Sub LabelJAPI(ByVal HpDC As IntPtr)
         Dim i As Short
         Dim Xcentro, Xbarra, Xlinha, Xesquerdo, theX, Yesquerdo, Xdireito, Ydireito As Single
         Dim IMulti, JJ, k As Short
@@ -205,7 +202,6 @@ Module Module2
         CorPen = System.Drawing.ColorTranslator.ToWin32(Color.Black)
         LPHpPen = CreatePen(PS_SOLID, 0, CorPen)
         OldPen = SelectObject(HpDC, LPHpPen)
-        '      l.v8.7()
         nomeHfont = "API Drawing Mode"
         LPHpFont1Name = CreateFont(-13, 0, 0, 0, 500, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
         LPHpFont2Name = CreateFont(-11, 0, 0, 0, 500, 0, 0, 0, 0, 0, 0, 0, 0, "Arial") 'cria uma nova fonte
@@ -266,7 +262,6 @@ Module Module2
                     'volta fonte anterior
                     SelectObject(HpDC, oppHFont)
                 End If
-                'l.v8.73)
             End If
             For IMulti = 1 To NJ(i)
                 JJ = CShort(2 ^ IMulti)
@@ -295,7 +290,7 @@ Module Module2
                                 ' Centred labels go under the main bar, not under the first
                                 ' sub-line.
                                 Xlinha = Xbarra
-                                Dim oppHFont As Integer 'l.7.31
+                                Dim oppHFont As Integer
                                 'Chama fonte MenoresQue1
                                 oppHFont = SelectObject(HpDC, LPHpFont2Name)
                                 SetBkMode(HpDC, OPAQUE)
@@ -341,7 +336,6 @@ Module Module2
         CorPen = System.Drawing.ColorTranslator.ToWin32(Color.Black)
         LPHpPen = CreatePen(PS_SOLID, 0, CorPen)
         OldPen = SelectObject(HpDC, LPHpPen)
-        'l.v8.7]
         Xcentro = CSng((Form1.PictureBox1.Width + 1) / 2 + HorzAdd)
         MultV = Form1.TrackBar2.Value
 
@@ -365,14 +359,13 @@ Module Module2
 
         SelectObject(HpDC, OldPen)
         DeleteObject(LPHpPen)
-        'l.v8.7]
     End Sub
     ''' <summary>
     ''' Draws the 1001 samples of Ygaulor from right to left, one pixel apart. Sample 1 is at
     ''' Xcentro + 500, so the curve spans 1000 px around the centre. For example, with Xcentro 300
     ''' it runs from 800 to -200, and the parts outside the box are clipped.
     ''' </summary>
-    Public Sub DesenhaGauLorAPI(ByVal HpDC As IntPtr) 'l.v7.10
+    Public Sub DesenhaGauLorAPI(ByVal HpDC As IntPtr)
         Dim i As Short
         Dim PtForV3 As POINTAPI
 
@@ -393,10 +386,8 @@ Module Module2
         LPHpPen = CreatePen(PS_SOLID, 0, CorPen)
         OldPen = SelectObject(HpDC, LPHpPen)
 
-        'l.v8.7()
         LPHpFontname = CreateFont(-13, 0, 900, 900, 500, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
         LPHpOldFont = SelectObject(HpDC, LPHpFontname)
-        'l.v8.70
         CorTexto = System.Drawing.ColorTranslator.ToWin32(Color.Red)
         epsi = SetTextColor(HpDC, CorTexto)
         '
@@ -462,10 +453,8 @@ ed1:
     Public Sub SoDesenhaExpSpAPI(ByVal HpDC As IntPtr)
         If ExpEspLido = False Then Return
         If ShowExpSpec = False Then Return
-        'l.v8.7[
         Dim Xesq, Yesq As Single
         Dim i As Integer
-        'l.v8.7]
         Dim LPHpPen, LPHpOldPen As Integer
         LPHpPen = CreatePen(PS_SOLID, 0, System.Drawing.ColorTranslator.ToWin32(Color.Blue))
         LPHpOldPen = SelectObject(HpDC, LPHpPen)
@@ -549,7 +538,6 @@ ed1:
             TextOut(HpDC, CInt(Xesq), CInt(Yesq), strMaxPos, Len(strMaxPos))
         Next
 
-        'l.v8.7[
         myGraphics.Dispose() : FontMaxPos.Dispose() : SFormat.Dispose()
 
         SelectObject(HpDC, LPHpOldPen)
@@ -558,14 +546,12 @@ ed1:
 
         SelectObject(HpDC, LPHpOldFont)
         DeleteObject(LPHpFontname)
-        'l.v8.7]
-        'l.v7.10]
     End Sub
     ''' <summary>
     ''' Writes the title, header and footer text, then draws the frame with a 3 px shadow on the
     ''' right and bottom. It relies on VertAdd from a copy run.
     ''' </summary>
-    Public Sub MolduraAPI(ByVal HpDC As IntPtr)   'l.vA.0)
+    Public Sub MolduraAPI(ByVal HpDC As IntPtr)
         Dim texto As String
         Dim LPHpFontname, LPHpFont2name, LPHpOldFont As Integer
 
@@ -637,7 +623,6 @@ ed1:
         X1 = 0 : Y1 = 25
         MoveToEx(HpDC, CInt(X1), CInt(Y1), PtForV4)
         LineTo(HpDC, CInt(Form1.PictureBox1.Width), CInt(Y1))
-        'l.v8.7]
         SelectObject(HpDC, OldPen)
         DeleteObject(LPHpPen)
         SelectObject(HpDC, LPHpOldFont)
@@ -699,7 +684,7 @@ ed1:
         End If
 
         ' Close Handle to Metafile
-        Dim LPHFile As Integer 'l.721()
+        Dim LPHFile As Integer
         LPHFile = CloseEnhMetaFile(pRet)
 
         ' Copy Metafile to the Clipboard, which owns the handle from then on
