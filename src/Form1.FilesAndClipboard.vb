@@ -264,7 +264,7 @@ ErrorHandler:
         ' The path starts 3 px inside the bottom-right corner. Rotating it 180 degrees about that
         ' point moves the text from below the corner to above it, reading bottom to top along the
         ' right edge.
-        Gp.AddString(Title, PictureBox4.Font.FontFamily, CInt(0), 11, New PointF(X, Y), DrawFormatLabel)
+        Gp.AddString(Title, PictureBox4.Font.FontFamily, 0, 11, New PointF(X, Y), DrawFormatLabel)
         Dim m As New System.Drawing.Drawing2D.Matrix
         m.RotateAt(180, New PointF(X, Y))
         Gp.Transform(m)
@@ -281,7 +281,7 @@ ErrorHandler:
         X = PictureBox3.Width - 3
         Y = PictureBox3.Height - 3
         Dim Gp2 As New System.Drawing.Drawing2D.GraphicsPath
-        Gp2.AddString(Title, PictureBox3.Font.FontFamily, CInt(0), 11, New PointF(X, Y), DrawFormatLabel)
+        Gp2.AddString(Title, PictureBox3.Font.FontFamily, 0, 11, New PointF(X, Y), DrawFormatLabel)
         Dim m2 As New System.Drawing.Drawing2D.Matrix
         m2.RotateAt(180, New PointF(X, Y))
         Gp2.Transform(m2)
@@ -403,13 +403,13 @@ ErrorHandler:
             ' The screen DC is the reference device for the new metafile. It is released only
             ' after the metafile is closed.
             hmdc = GetDC(0)
-            hMF = CreateEnhMetaFile(hmdc, FilNam3, rectAreaClip, CStr(0))
+            hMF = CreateEnhMetaFile(hmdc, FilNam3, rectAreaClip, "0")
             If hMF <> 0 Then
                 ' Map mode 8 is MM_ANISOTROPIC. The window and viewport extents set next only take
                 ' effect in this mode (or the isotropic one), so this call has to come first.
                 Module1.SetMapMode(hMF, 8)
-                Module2.SetWindowExtEx(hMF, rectAreaClip.Right - rectAreaClip.Left, rectAreaClip.Bottom - rectAreaClip.Top, CType(Nothing, Size))
-                Module2.SetViewportExtEx(hMF, Mylpemh.rclBounds.Right - Mylpemh.rclBounds.Left, Mylpemh.rclBounds.Bottom - Mylpemh.rclBounds.Top, CType(Nothing, Size))
+                Module2.SetWindowExtEx(hMF, rectAreaClip.Right - rectAreaClip.Left, rectAreaClip.Bottom - rectAreaClip.Top, Nothing)
+                Module2.SetViewportExtEx(hMF, Mylpemh.rclBounds.Right - Mylpemh.rclBounds.Left, Mylpemh.rclBounds.Bottom - Mylpemh.rclBounds.Top, Nothing)
                 Module1.PlayEnhMetaFile(hMF, HandleFil, rectAreaClip)
             Else
                 MsgBox("NECA DE PITIBIRIBA")

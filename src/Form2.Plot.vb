@@ -112,7 +112,7 @@ Partial Public Class Form2
         Fdelta001ST = Int(XnmrHz(NInic) / SFMeu * 100) / 100
         Fdelta0001ST = Int(XnmrHz(NInic) / SFMeu * 1000) / 1000
 
-        List4.Items.Add("FdeltaST=" & CInt(FdeltaST))
+        List4.Items.Add("FdeltaST=" & FdeltaST)
         List4.Items.Add("Fdelta01ST=" & Fdelta01ST)
 
         ' Pixels per scale unit. XnmrHz(NInic) must exceed XnmrHz(NFin) for the ticks to run left
@@ -127,12 +127,12 @@ Partial Public Class Form2
         ' The scale falls from left to right, so the whole value FdeltaST lies right of the left
         ' edge. A left edge of 7.2468 with XMult 100 puts the first tick at Round(24.68) = 25.
         Xgraf = Round(((XnmrHz(NInic) / SFMeu - FdeltaST) * XMult))
-        XIgraf = CInt(HeightAd + BaseLine + 8)
+        XIgraf = HeightAd + BaseLine + 8
         IXgraf = Xgraf
-        YIgraf = CInt(HeightAd + BaseLine + 17)
+        YIgraf = HeightAd + BaseLine + 17
         MoveToEx(HpDC, Xgraf, XIgraf, Pnt)
         LineTo(HpDC, IXgraf, YIgraf)
-        strngg = CStr(CInt(FdeltaST))
+        strngg = CStr(FdeltaST)
         S1 = Len(strngg)
         ' Shifts the label left by 2.5 pixels per character to roughly centre it on the tick.
         TextOut(HpDC, IXgraf - S1 * 2.5, YIgraf, strngg, Len(strngg))
@@ -142,7 +142,7 @@ Partial Public Class Form2
             IXgraf = Xgraf
             MoveToEx(HpDC, Xgraf, XIgraf, Pnt)
             LineTo(HpDC, IXgraf, YIgraf)
-            strngg = CStr(CInt(FdeltaST) - ContPont)
+            strngg = CStr(FdeltaST - ContPont)
             S1 = Len(strngg)
             TextOut(HpDC, IXgraf - S1 * 2.5, YIgraf, strngg, Len(strngg))
         Next ContPont
@@ -163,7 +163,7 @@ Partial Public Class Form2
             For ContPont = 0 To Int((XnmrHz(NInic) - XnmrHz(NFin)) / SFMeu * 10)
                 Xgraf = Round(((XnmrHz(NInic) / SFMeu - Fdelta01ST + ContPont / 10) * XMult))
                 IXgraf = Xgraf
-                YIgraf = CInt(HeightAd + BaseLine + 14)
+                YIgraf = HeightAd + BaseLine + 14
                 MoveToEx(HpDC, Xgraf, XIgraf, Pnt)
                 LineTo(HpDC, IXgraf, YIgraf)
                 If S2 < 4 Then
@@ -200,7 +200,7 @@ Partial Public Class Form2
             For ContPont = 0 To Int((XnmrHz(NInic) - XnmrHz(NFin)) / SFMeu * 100)
                 Xgraf = Round(((XnmrHz(NInic) / SFMeu - Fdelta001ST + ContPont / 100) * XMult))
                 IXgraf = Xgraf
-                YIgraf = CInt(HeightAd + BaseLine + 11)
+                YIgraf = HeightAd + BaseLine + 11
                 MoveToEx(HpDC, Xgraf, XIgraf, Pnt)
                 LineTo(HpDC, IXgraf, YIgraf)
                 If S2 < 4 Then
@@ -231,7 +231,7 @@ Partial Public Class Form2
                 Xgraf = Round(((XnmrHz(NInic) / SFMeu - Fdelta0001ST + ContPont / 1000) * XMult))
 
                 IXgraf = Xgraf
-                YIgraf = CInt(HeightAd + BaseLine + 10)
+                YIgraf = HeightAd + BaseLine + 10
                 MoveToEx(HpDC, Xgraf, XIgraf, Pnt)
                 LineTo(HpDC, IXgraf, YIgraf)
                 If S2 < 4 Then
@@ -358,17 +358,17 @@ Partial Public Class Form2
         Fdelta001ST = Int(XnmrHz(NInic) / SFMeu * 100) / 100
         Fdelta0001ST = Int(XnmrHz(NInic) / SFMeu * 1000) / 1000
 
-        List4.Items.Add("FdeltaST=" & CInt(FdeltaST))
+        List4.Items.Add("FdeltaST=" & FdeltaST)
         List4.Items.Add("Fdelta01ST=" & Fdelta01ST)
 
         XMult = PictureBox1.ClientRectangle.Width / ((XnmrHz(NInic) - XnmrHz(NFin)) / SFMeu)
 
         XI = Int(((XnmrHz(NInic) / SFMeu - FdeltaST) * XMult))
-        YI = CInt(HeightAd + BaseLine + 8)
+        YI = HeightAd + BaseLine + 8
         X1 = XI
-        Y1 = CInt(HeightAd + BaseLine + 17)
+        Y1 = HeightAd + BaseLine + 17
         G.DrawLine(System.Drawing.Pens.Black, XI, YI, X1, Y1)
-        S2 = CInt(FdeltaST)
+        S2 = FdeltaST
         S1 = Len(S2)
         G.DrawString(S2, FontOneMhz, Brushes.Black, X1 - 2 - S1 * 3, Y1)
 
@@ -377,7 +377,7 @@ Partial Public Class Form2
             XI = Int(((XnmrHz(NInic) / SFMeu - FdeltaST + ContPont) * XMult))
             X1 = XI
             G.DrawLine(System.Drawing.Pens.Black, XI, YI, X1, Y1)
-            S2 = CInt(FdeltaST) - ContPont
+            S2 = FdeltaST - ContPont
             S1 = Len(S2)
             G.DrawString(S2, FontOneMhz, Brushes.Black, X1 - 2 - S1 * 3, Y1)
         Next ContPont
@@ -391,7 +391,7 @@ Partial Public Class Form2
         For ContPont = 0 To Int((XnmrHz(NInic) - XnmrHz(NFin)) / SFMeu * 10)
             XI = Int(((XnmrHz(NInic) / SFMeu - Fdelta01ST + ContPont / 10) * XMult))
             X1 = XI
-            Y1 = CInt(HeightAd + BaseLine + 14)
+            Y1 = HeightAd + BaseLine + 14
             G.DrawLine(System.Drawing.Pens.Black, XI, YI, X1, Y1)
             ' Only ticks 0 to 3 get a label.
             If ContPont < 4 Then
@@ -413,7 +413,7 @@ Partial Public Class Form2
         For ContPont = 0 To Int((XnmrHz(NInic) - XnmrHz(NFin)) / SFMeu * 100)
             XI = Int(((XnmrHz(NInic) / SFMeu - Fdelta001ST + ContPont / 100) * XMult))
             X1 = XI
-            Y1 = CInt(HeightAd + BaseLine + 11)
+            Y1 = HeightAd + BaseLine + 11
             G.DrawLine(System.Drawing.Pens.Black, XI, YI, X1, Y1)
             If ContPont < 4 Then
                 Valor = Int((Fdelta001ST - ContPont / 100 + 0.00001) * 100) / 100
@@ -435,7 +435,7 @@ Partial Public Class Form2
             XI = Int(((XnmrHz(NInic) / SFMeu - Fdelta0001ST + ContPont / 1000) * XMult))
 
             X1 = XI
-            Y1 = CInt(HeightAd + BaseLine + 10)
+            Y1 = HeightAd + BaseLine + 10
             G.DrawLine(System.Drawing.Pens.Black, XI, YI, X1, Y1)
             If ContPont < 4 Then
                 Valor = Int((Fdelta0001ST - ContPont / 1000 + 0.00001) * 1000) / 1000

@@ -324,7 +324,7 @@ Module Module1
 			For I = 1 To NJ(H)
 				For K = 1 To 2 ^ I
 					MedCs = MedCh - (ChemShiftH(H) - LinJ(H, I, K)) * MultH
-					DX = 20 + CShort(I * (Altura + AltCasinha)) 'Dx é a posição vertical
+					DX = 20 + I * (Altura + AltCasinha) 'Dx é a posição vertical
 					Graf2.DrawLine(Pens.Black, MedCs, DX, MedCs, DX + Altura) 'Barras verticais separadores.
 					If I < NJ(H) Then
 						' As 2 linhas diagonais dos demais Js
@@ -380,7 +380,7 @@ Module Module1
 			For I = 1 To NJ(H)
 				For K = 1 To 2 ^ I
 					MedCs = MedCh - (ChemShiftH(H) - LinJ(H, I, K)) * MultH
-					DX = 20 + CShort(I * (Altura + AltCasinha)) 'Dx é a posição vertical
+					DX = 20 + I * (Altura + AltCasinha) 'Dx é a posição vertical
 					If I < NJ(H) Then
 						' As 2 linhas diagonais dos demais Js
 						LeftJ = MedCs - (J(H, I + 1) / 2) * MultH
@@ -593,8 +593,8 @@ Module Module1
 				Exit For
 			End If
 		Next
-		RatioX = CDbl(Form1.PictureBox1.Width) / CDbl(CInt(NXYFin - NXYInic))
-		Form1.ListBox2.Items.Add("NXYFin-NXYInic = " + CStr(CInt(NXYFin - NXYInic))) : Form1.ListBox2.Items.Add("RatioX = " + CStr(RatioX))
+		RatioX = Form1.PictureBox1.Width / (NXYFin - NXYInic)
+		Form1.ListBox2.Items.Add("NXYFin-NXYInic = " + CStr(NXYFin - NXYInic)) : Form1.ListBox2.Items.Add("RatioX = " + CStr(RatioX))
 
 		YexpMax = 0
 		For H = NXYInic To NXYFin
@@ -695,7 +695,7 @@ Module Module1
 			A = Mid(S, I, 1)
 			' The Mid statement replaces the character in place; this works only when both
 			' separators are single characters.
-			If A = WrongDecSep Then Mid(S, I, 1) = CStr(DecSep)
+			If A = WrongDecSep Then Mid(S, I, 1) = DecSep
 		Next
 	End Sub
 

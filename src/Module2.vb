@@ -566,16 +566,16 @@ ed1:
         TextOut(HpDC, CInt(Xreferencia), CInt(Yreferencia), texto, Len(texto))
         texto = "Example Institute - Chemistry Lab"
         Xreferencia = Form1.PictureBox1.Width - 250
-        TextOut(HpDC, CInt(Xreferencia), CInt(3), texto, Len(texto))
+        TextOut(HpDC, CInt(Xreferencia), 3, texto, Len(texto))
         texto = "FOMSC3_2010 - First Order Multiplet Simulator/Checker"
         Yreferencia = Form1.PictureBox1.Height + VertAdd + 3
-        TextOut(HpDC, CInt(3), CInt(Yreferencia), texto, Len(texto))
+        TextOut(HpDC, 3, CInt(Yreferencia), texto, Len(texto))
         ' MARCA A FONTE
         ' Marca a 2ª font
         LPHpFont2name = CreateFont(-10, 0, 0, 0, 400, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
         SelectObject(HpDC, LPHpFont2name)
         texto = "Width at half height = " & Form1.Label8.Text
-        TextOut(HpDC, CInt(3), CInt(3), texto, Len(texto))
+        TextOut(HpDC, 3, 3, texto, Len(texto))
         texto = "Simulated Spectrum Line Shape: " & Form1.Label5.Text & " Gaussian + " & Form1.Label6.Text & " Lorentzian"
         Xreferencia = Form1.PictureBox1.Width - 350
         TextOut(HpDC, CInt(Xreferencia), CInt(Yreferencia), texto, Len(texto))
@@ -606,19 +606,19 @@ ed1:
         MoveToEx(HpDC, CInt(X1), CInt(Y1), PtForV4)
         X2 = X1 : Y2 = Form1.PictureBox1.Height + 28 + 25
         LineTo(HpDC, CInt(X2), CInt(Y2))
-        LineTo(HpDC, CInt(1), CInt(Y2))
+        LineTo(HpDC, 1, CInt(Y2))
 
         X1 = Form1.PictureBox1.Width + 2 : Y1 = 2
         MoveToEx(HpDC, CInt(X1), CInt(Y1), PtForV4)
         X2 = X1 : Y2 = Form1.PictureBox1.Height + 29 + 25
         LineTo(HpDC, CInt(X2), CInt(Y2))
-        LineTo(HpDC, CInt(2), CInt(Y2))
+        LineTo(HpDC, 2, CInt(Y2))
 
         X1 = Form1.PictureBox1.Width + 3 : Y1 = 3
         MoveToEx(HpDC, CInt(X1), CInt(Y1), PtForV4)
         X2 = Form1.PictureBox1.Width + 3 : Y2 = Form1.PictureBox1.Height + 30 + 25
         LineTo(HpDC, CInt(X2), CInt(Y2))
-        LineTo(HpDC, CInt(3), CInt(Y2))
+        LineTo(HpDC, 3, CInt(Y2))
         ' This line closes the 26 px header band that the copy offset leaves free.
         X1 = 0 : Y1 = 25
         MoveToEx(HpDC, CInt(X1), CInt(Y1), PtForV4)
@@ -633,7 +633,7 @@ ed1:
     Public Sub MetaFileCreation()
         Dim XScaling, YScaling As Single
         Dim pRet As Integer
-        Dim DC_Screen As Integer = GetDC(CType(Nothing, IntPtr))
+        Dim DC_Screen As Integer = GetDC(IntPtr.Zero)
         Dim LogPixPolgX, LogPixPolgY, LogPixPcmX, LogPixPcmY As Integer
         Dim TmWidthP, TmHeightP As Integer
 
@@ -657,7 +657,7 @@ ed1:
         ' example, a 597 px wide client at 96 DPI gives (597 + 3) / 96 = 6.25 in, which is 15875
         ' units.
         SetRect(Buffer_Rect, 0, 0, CInt(XScaling * 2540), CInt(YScaling * 2540))
-        pRet = CreateEnhMetaFile(CInt(DC_Screen), FilNam, Buffer_Rect, 0)
+        pRet = CreateEnhMetaFile(DC_Screen, FilNam, Buffer_Rect, 0)
 
         ' Assess metafile was created and draw on to it
         If pRet Then
@@ -691,7 +691,7 @@ ed1:
         Form1.CopyClip(LPHFile)
 
         ' Release the screen DC
-        ReleaseDC(CType(Nothing, IntPtr), DC_Screen)
+        ReleaseDC(IntPtr.Zero, DC_Screen)
 
         Copiando = False
 
