@@ -300,10 +300,7 @@ ErrorHandler:
     End Sub
 
     Private Sub ExperimentalSpectrumToolStripMenuItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ExperimentalSpectrumToolStripMenuItem.Click
-        Dim Checked As Boolean
-        Checked = ExperimentalSpectrumToolStripMenuItem.Checked
-
-        If Checked Then
+        If ExperimentalSpectrumToolStripMenuItem.Checked Then
             ExperimentalSpectrumToolStripMenuItem.Checked = False
             ShowExpSpec = False
             Panel7.Visible = False
@@ -342,10 +339,8 @@ ErrorHandler:
     End Sub
 
     Private Sub EditToolStripMenuItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles EditToolStripMenuItem.Click
-        Dim Formato As Integer
         ' Paste is enabled only while an enhanced metafile is on the clipboard.
-        Formato = IsClipboardFormatAvailable(CF_ENHMETAFILE)
-        If Formato = 0 Then
+        If IsClipboardFormatAvailable(CF_ENHMETAFILE) = 0 Then
             PasteToolStripMenuItem.Enabled = False
         Else
             PasteToolStripMenuItem.Enabled = True
@@ -353,10 +348,7 @@ ErrorHandler:
 
     End Sub
     Private Sub PasteToolStripMenuItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PasteToolStripMenuItem.Click
-        Dim Formato As Integer
-        Formato = IsClipboardFormatAvailable(CF_ENHMETAFILE)
-
-        If Formato = 0 Then
+        If IsClipboardFormatAvailable(CF_ENHMETAFILE) = 0 Then
             MsgBox("There is no metafile picture in the clipboard!", MsgBoxStyle.Critical, "No Picture!")
         Else
             Dim ratio As Single
@@ -365,10 +357,9 @@ ErrorHandler:
             Dim mF As System.Drawing.Imaging.Metafile
             PictureBox8.Visible = False
             PictureBox8.SizeMode = PictureBoxSizeMode.AutoSize
-            Dim hWnd As IntPtr
             ' The clipboard has to be open for GetClipboardData to succeed. The handle is read and
             ' its header copied before CloseClipboard, while it is still valid.
-            hWnd = OpenClipboard(Me.Handle)
+            OpenClipboard(Me.Handle)
             Chand = GetClipboardData(CF_ENHMETAFILE)
             ' Passing False means GDI+ will not delete the handle when the Metafile is disposed.
             ' The clipboard still owns that handle.
@@ -426,8 +417,7 @@ ErrorHandler:
     End Sub
 
     Private Sub LabelTitle_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LabelTitle.DoubleClick
-        Dim InputBoxAnswer As String = ""
-        InputBoxAnswer = InputBox("Enter a new title for the spectrum", "Rename Spectrum", TituloEsp)
+        Dim InputBoxAnswer As String = InputBox("Enter a new title for the spectrum", "Rename Spectrum", TituloEsp)
         ' Cancel and an empty entry both return "", which keeps the current title.
         If InputBoxAnswer = "" Then
             InputBoxAnswer = TituloEsp
@@ -466,16 +456,13 @@ ErrorHandler:
 
     End Sub
     Public Sub CopyClip(ByVal hMDC As IntPtr)
-        Dim Clipped As Integer
-        Dim ClippedHandle As IntPtr
-        Clipped = OpenClipboard(Me.Handle)
+        OpenClipboard(Me.Handle)
         ' EmptyClipboard makes this window the clipboard owner, which SetClipboardData needs. Once
         ' SetClipboardData accepts hMDC, the system owns the handle, so the caller must not delete
         ' it.
-        Clipped = EmptyClipboard()
-        ClippedHandle = SetClipboardData(CF_ENHMETAFILE, hMDC)
-        Dim Retorno As Integer
-        Retorno = CloseClipboard()
+        EmptyClipboard()
+        SetClipboardData(CF_ENHMETAFILE, hMDC)
+        CloseClipboard()
     End Sub
 
     Private Sub OpenToolStripMenuItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OpenToolStripMenuItem.Click

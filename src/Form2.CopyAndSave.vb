@@ -11,7 +11,6 @@ Partial Public Class Form2
         Dim hMF As Integer
         Dim hEmf As Integer
         Dim hNewEMF As IntPtr
-        Dim Ret As Integer
         Dim r As RECT
         Dim Tamanho As System.Drawing.Size
 
@@ -95,7 +94,7 @@ Partial Public Class Form2
             EmptyClipboard()
 
             hNewEMF = SetClipboardData(CF_ENHMETAFILE, hEmf)
-            Ret = CloseClipboard()
+            CloseClipboard()
         End If
 
         'Once on the clipboard the metafile belongs to the system; only one it refused is deleted here.
@@ -114,7 +113,7 @@ Partial Public Class Form2
     ''' </summary>
     Sub Moldura(ByRef HpDC As Integer)
 
-        Dim hPen, hOPen, ret As Integer 'Conta refrencias a Pen ( Para desaloca-la )
+        Dim hPen, hOPen As Integer 'Conta refrencias a Pen ( Para desaloca-la )
         Dim QSX As POINTAPI
 
 
@@ -176,9 +175,9 @@ Partial Public Class Form2
 
         ' The old pen is selected back first, because a GDI object must not be deleted while it is
         ' selected.
-        ret = SelectObject(HpDC, hOPen)
+        SelectObject(HpDC, hOPen)
 
-        ret = DeleteObject(hPen)
+        DeleteObject(hPen)
 
 
         ' In the Symbol font "d" shows as the Greek delta, giving the label "δ (ppm)". A negative
@@ -197,7 +196,7 @@ Partial Public Class Form2
 
         hFont = CreateFont(-12, 0, 0, 0, 400, 0, 0, 0, 0, 0, 0, 0, 0, "Times New Roman")
 
-        ret = SelectObject(HpDC, hFont)
+        SelectObject(HpDC, hFont)
 
         msg = "(ppm)"
 
@@ -215,7 +214,7 @@ Partial Public Class Form2
 
         hFont2 = CreateFont(-13, 0, 0, 0, 900, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
 
-        ret = SelectObject(HpDC, hFont2)
+        SelectObject(HpDC, hFont2)
 
         msg = Label10.Text
 
@@ -227,11 +226,11 @@ Partial Public Class Form2
 
         ' All three fonts are created by this method. The original font is restored before they
         ' are deleted.
-        ret = SelectObject(HpDC, hOFont)   ' selects old font
+        SelectObject(HpDC, hOFont)   ' selects old font
 
-        ret = DeleteObject(hFont)
-        ret = DeleteObject(hFont1)
-        ret = DeleteObject(hFont2)
+        DeleteObject(hFont)
+        DeleteObject(hFont1)
+        DeleteObject(hFont2)
 
     End Sub
 

@@ -25,7 +25,6 @@ Partial Public Class Form2
         Dim br As RECT
         Dim NomeArquivo As String
         Dim hemf As Integer
-        Dim boolret As Integer
         Dim ContPont As Integer
         Dim Xgraf As Integer
         Dim IXgraf As Integer
@@ -265,7 +264,7 @@ Partial Public Class Form2
                 NomeArquivo = FilNamSF
             End If
             hemf = GetEnhMetaFile(NomeArquivo)
-            boolret = PlayEnhMetaFile(HpDC, hemf, br)
+            PlayEnhMetaFile(HpDC, hemf, br)
             DeleteEnhMetaFile(hemf)
         End If
 

@@ -10,12 +10,9 @@ Public Class Form4
 
     Private Sub Form4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim diretorio As String
-        diretorio = My.Application.Info.DirectoryPath
-
         ' The program folder replaces the designer text, so the Copy button always copies this
         ' path.
-        Label2.Text = diretorio
+        Label2.Text = My.Application.Info.DirectoryPath
 
     End Sub
 End Class
