@@ -19,28 +19,28 @@ Partial Public Class Form2
         DC = GetDC(0)
 
 
-        Dim scrWidth As Integer
-        Dim scrHeight As Integer
-        Dim LogPxlsX As Integer
-        Dim LogPxlsY As Integer
-        Dim alfa As Integer
-        Dim self As Integer
-        LogPxlsX = GetDeviceCaps(DC, 8) ' size in px
-        LogPxlsY = GetDeviceCaps(DC, 10) ' size in px
-        scrWidth = GetDeviceCaps(DC, 4) ' size in mm
-        scrHeight = GetDeviceCaps(DC, 6) ' size in mm
-        alfa = GetDeviceCaps(DC, 88) ' px per logical inch
-        self = GetDeviceCaps(DC, 90) ' px per logical inch
+        Dim HorzSize As Integer
+        Dim VertSize As Integer
+        Dim HorzRes As Integer
+        Dim VertRes As Integer
+        Dim LogPixelsX As Integer
+        Dim LogPixelsY As Integer
+        HorzRes = GetDeviceCaps(DC, 8) ' size in px
+        VertRes = GetDeviceCaps(DC, 10) ' size in px
+        HorzSize = GetDeviceCaps(DC, 4) ' size in mm
+        VertSize = GetDeviceCaps(DC, 6) ' size in mm
+        LogPixelsX = GetDeviceCaps(DC, 88) ' px per logical inch
+        LogPixelsY = GetDeviceCaps(DC, 90) ' px per logical inch
 
 
         'valor base: 1 pol -> 96 px ; 96 px -> 1 pol .
 
-        WindowExtX = (PictureBox1.ClientRectangle.Width + 2) / (alfa)
+        WindowExtX = (PictureBox1.ClientRectangle.Width + 2) / LogPixelsX
 
         ' The extra 3 px in height and 2 px in width make room for the shadow lines Moldura draws
         ' past the bottom and right edges.
         WindowExtY = (PictureBox1.ClientRectangle.Height +
-                      PictureBox2.ClientRectangle.Height + Panel3.Height + 3) / self
+                      PictureBox2.ClientRectangle.Height + Panel3.Height + 3) / LogPixelsY
 
         ' CreateEnhMetaFile takes the frame in 0.01 mm, so inches are multiplied by 2540. For
         ' example, a 958 px wide chart at 96 px per inch gives (958 + 2) / 96 = 10 inches, or
@@ -56,12 +56,12 @@ Partial Public Class Form2
 
             ' The window extent equals the chart size in screen pixels, so the drawing routines
             ' can keep using form pixel coordinates.
-            SetWindowExtEx(hMF, WindowExtX * alfa, WindowExtY * self, Tamanho)
+            SetWindowExtEx(hMF, WindowExtX * LogPixelsX, WindowExtY * LogPixelsY, Tamanho)
 
             ' The viewport extent turns inches into device pixels from the physical screen size
             ' (25.4 mm per inch times pixels per mm).
-            SetViewportExtEx(hMF, WindowExtX * 25.4 * LogPxlsX / scrWidth,
-                                WindowExtY * 25.4 * LogPxlsY / scrHeight, Tamanho)
+            SetViewportExtEx(hMF, WindowExtX * 25.4 * HorzRes / HorzSize,
+                                WindowExtY * 25.4 * VertRes / VertSize, Tamanho)
 
             ' draw using GDI calls
 
@@ -114,7 +114,7 @@ Partial Public Class Form2
     Sub Moldura(ByRef HpDC As Integer)
 
         Dim hPen, hOPen As Integer 'Conta refrencias a Pen ( Para desaloca-la )
-        Dim QSX As POINTAPI
+        Dim PrevPoint As POINTAPI
 
 
         Dim hFont As Integer, hOFont As Integer
@@ -148,20 +148,20 @@ Partial Public Class Form2
 
         'limpo o canal 1 : HpDC, seleciono a caneta
         hOPen = SelectObject(HpDC, hPen)
-        MoveToEx(HpDC, 0, 0, QSX)
+        MoveToEx(HpDC, 0, 0, PrevPoint)
 
         LineTo(HpDC, LimAlfa, 0)
         LineTo(HpDC, LimAlfa, PontoFinalY)
         LineTo(HpDC, 0, PontoFinalY)
         LineTo(HpDC, 0, 0)
 
-        MoveToEx(HpDC, 0, TopTex2, QSX)
+        MoveToEx(HpDC, 0, TopTex2, PrevPoint)
 
         LineTo(HpDC, LimAlfa, TopTex2)
 
         ' The shadow lines are offset 1 to 3 px right and down. MetaFileCreationSpec sizes the
         ' frame to include them.
-        MoveToEx(HpDC, 1, PontoFinalY + 1, QSX)
+        MoveToEx(HpDC, 1, PontoFinalY + 1, PrevPoint)
 
         LineTo(HpDC, LimAlfa + 1, PontoFinalY + 1) 'desenho aqui!
         LineTo(HpDC, LimAlfa + 1, 1) 'desenho aqui!

@@ -8,19 +8,19 @@ Partial Public Class Form2
     Public WithEvents List4 As System.Windows.Forms.ListBox
 
     Public Sub ReadParameters()
-        Dim FileName As String, FileName22 As Short, Temp11 As String, A As OpenFileDialog, NName As String, TempByteArray1 As Byte, I As Short
+        Dim FileName As String, Pos As Short, LineText As String, A As OpenFileDialog, NName As String, OneByte As Byte, I As Short
         Me.List3.Items.Clear()
         If OpenTutti = False Then
             FileName = Me.OpenFileDialog1.FileName
-            FileName22 = Len(FileName)
+            Pos = Len(FileName)
             ' Cut the path at the last separator ("\" or "/") so that procs is looked for beside
             ' the chosen file. A path without a separator is left unchanged.
-            Do While FileName22 >= 1
-                If Mid(FileName, FileName22, 1) = "\" Or Mid(FileName, FileName22, 1) = "/" Then
-                    FileName = Mid(FileName, 1, FileName22 - 1)
+            Do While Pos >= 1
+                If Mid(FileName, Pos, 1) = "\" Or Mid(FileName, Pos, 1) = "/" Then
+                    FileName = Mid(FileName, 1, Pos - 1)
                     Exit Do
                 Else
-                    FileName22 = FileName22 - 1
+                    Pos = Pos - 1
                 End If
             Loop
         Else
@@ -30,50 +30,50 @@ Partial Public Class Form2
             A.FileName = NName
         End If
         FileOpen(1, FileName & "\procs", OpenMode.Binary, OpenAccess.Read)
-        FileName22 = 0
-        Temp11 = ""
+        Pos = 0
+        LineText = ""
         Do While Not EOF(1)
-            FileName22 = FileName22 + 1
+            Pos = Pos + 1
 
-            FileGet(1, TempByteArray1)
-            Temp11 = Temp11 + Chr(TempByteArray1)
-            If TempByteArray1 = 10 Then
+            FileGet(1, OneByte)
+            LineText = LineText + Chr(OneByte)
+            If OneByte = 10 Then
                 ' Only the LF is removed here. A CR in front of it stays in the text.
-                Temp11 = Mid(Temp11, 1, Len(Temp11) - 1)
-                If Mid(Temp11, 1, 8) = "##$ABSF1" Then
-                    Me.List3.Items.Add(Temp11)
+                LineText = Mid(LineText, 1, Len(LineText) - 1)
+                If Mid(LineText, 1, 8) = "##$ABSF1" Then
+                    Me.List3.Items.Add(LineText)
                     ' The value starts after the key and its "="; Val skips leading blanks and
                     ' stops at the first non-numeric character.
-                    Temp11 = Mid(Temp11, 10, Len(Temp11) - 9)
-                    ABSF1 = Val(Temp11)
+                    LineText = Mid(LineText, 10, Len(LineText) - 9)
+                    ABSF1 = Val(LineText)
                     Me.List3.Items.Add("ABSF1=" & ABSF1)
-                ElseIf Mid(Temp11, 1, 8) = "##$ABSF2" Then
-                    Me.List3.Items.Add(Temp11)
-                    Temp11 = Mid(Temp11, 10, Len(Temp11) - 9)
-                    ABSF2 = Val(Temp11)
+                ElseIf Mid(LineText, 1, 8) = "##$ABSF2" Then
+                    Me.List3.Items.Add(LineText)
+                    LineText = Mid(LineText, 10, Len(LineText) - 9)
+                    ABSF2 = Val(LineText)
                     Me.List3.Items.Add("ABSF2=" & ABSF2)
                     ' This uses whatever ABSF1 holds at this moment, so it is correct only if
                     ' ABSF1 appears earlier in the file.
                     Me.List3.Items.Add("(ABSF1-ABSF2)/32767=" & (ABSF1 - ABSF2) / 32767)
-                ElseIf Mid(Temp11, 1, 9) = "##$YMAX_p" Then
-                    Me.List3.Items.Add(Temp11)
-                    Temp11 = Mid(Temp11, 11, Len(Temp11) - 10)
-                    YMAX_p = Val(Temp11)
+                ElseIf Mid(LineText, 1, 9) = "##$YMAX_p" Then
+                    Me.List3.Items.Add(LineText)
+                    LineText = Mid(LineText, 11, Len(LineText) - 10)
+                    YMAX_p = Val(LineText)
                     Me.List3.Items.Add("YMAX_p=" & YMAX_p)
-                ElseIf Mid(Temp11, 1, 9) = "##$YMIN_p" Then
-                    Me.List3.Items.Add(Temp11)
-                    Temp11 = Mid(Temp11, 11, Len(Temp11) - 10)
-                    YMIN_p = Val(Temp11)
+                ElseIf Mid(LineText, 1, 9) = "##$YMIN_p" Then
+                    Me.List3.Items.Add(LineText)
+                    LineText = Mid(LineText, 11, Len(LineText) - 10)
+                    YMIN_p = Val(LineText)
                     Me.List3.Items.Add("YMIN_p=" & YMIN_p)
-                ElseIf Mid(Temp11, 1, 5) = "##$SF" Then
-                    Me.List3.Items.Add(Temp11)
-                    Temp11 = Mid(Temp11, 7, Len(Temp11) - 6)
-                    SF = Val(Temp11)
+                ElseIf Mid(LineText, 1, 5) = "##$SF" Then
+                    Me.List3.Items.Add(LineText)
+                    LineText = Mid(LineText, 7, Len(LineText) - 6)
+                    SF = Val(LineText)
                     Me.List3.Items.Add("SF=" & SF)
-                ElseIf Mid(Temp11, 1, 10) = "##$BYTORDP" Then
-                    Me.List3.Items.Add(Temp11)
-                    Temp11 = Mid(Temp11, 12, Len(Temp11) - 11)
-                    BYTORDP = Val(Temp11)
+                ElseIf Mid(LineText, 1, 10) = "##$BYTORDP" Then
+                    Me.List3.Items.Add(LineText)
+                    LineText = Mid(LineText, 12, Len(LineText) - 11)
+                    BYTORDP = Val(LineText)
                     Me.List3.Items.Add("BYTORDP=" & BYTORDP)
                     ' Only BYTORDP=1 selects big endian. Every other value, including a missing
                     ' key, means little endian.
@@ -83,7 +83,7 @@ Partial Public Class Form2
                         BigEnd = False
                     End If
                 End If
-                Temp11 = ""
+                LineText = ""
             End If
         Loop
         FileClose(1)
@@ -92,7 +92,7 @@ Partial Public Class Form2
     Public Sub ReadAcqusFile()
         Dim Pasta As String, Di As DirectoryInfo, Fi As FileInfo, Fsa() As FileInfo, NameF As System.Windows.Forms.ListViewItem
         Dim FTempName As String, NameFile As Short = 0
-        Dim FByteArray11 As Byte, I As Integer, Posit22 As Integer, Temp11 As String, A As System.Windows.Forms.OpenFileDialog
+        Dim OneByte As Byte, I As Integer, Posit22 As Integer, LineText As String, A As System.Windows.Forms.OpenFileDialog
         Dim FName As String
         Me.List4.Items.Clear()
         FileNotFound = True 'It is assumed that the file was not found
@@ -154,54 +154,54 @@ fim1:
         FileNotFound = False
         Me.List4.Items.Add(Pasta & "\" & "acqus")
         I = 0
-        Temp11 = ""
+        LineText = ""
         Do While Not EOF(2)
             I = I + 1
-            FileGet(2, FByteArray11)
-            Temp11 = Temp11 + Chr(FByteArray11)
+            FileGet(2, OneByte)
+            LineText = LineText + Chr(OneByte)
 
-            If FByteArray11 = 10 Then
-                Temp11 = Mid(Temp11, 1, Len(Temp11) - 1)
-                If Mid(Temp11, 1, 7) = "##$NUC1" Then
-                    Me.List4.Items.Add(Temp11)
-                    Temp11 = Mid(Temp11, 10, Len(Temp11) - 9)
-                    Nucleus = Temp11
+            If OneByte = 10 Then
+                LineText = Mid(LineText, 1, Len(LineText) - 1)
+                If Mid(LineText, 1, 7) = "##$NUC1" Then
+                    Me.List4.Items.Add(LineText)
+                    LineText = Mid(LineText, 10, Len(LineText) - 9)
+                    Nucleus = LineText
                     Me.List4.Items.Add("Nucleus=" & Nucleus)
-                ElseIf Mid(Temp11, 1, 5) = "##$O1" Then
-                    Me.List4.Items.Add(Temp11)
-                    Temp11 = Mid(Temp11, 8, Len(Temp11) - 7)
-                    O1 = Val(Temp11)
+                ElseIf Mid(LineText, 1, 5) = "##$O1" Then
+                    Me.List4.Items.Add(LineText)
+                    LineText = Mid(LineText, 8, Len(LineText) - 7)
+                    O1 = Val(LineText)
                     Me.List4.Items.Add("O1=" & O1)
-                ElseIf Mid(Temp11, 1, 7) = "##$SFO1" Then
-                    Me.List4.Items.Add(Temp11)
-                    Temp11 = Mid(Temp11, 10, Len(Temp11) - 9)
-                    SFO1 = Val(Temp11)
+                ElseIf Mid(LineText, 1, 7) = "##$SFO1" Then
+                    Me.List4.Items.Add(LineText)
+                    LineText = Mid(LineText, 10, Len(LineText) - 9)
+                    SFO1 = Val(LineText)
                     Me.List4.Items.Add("SFO1=" & SFO1)
-                ElseIf Mid(Temp11, 1, 10) = "##$SOLVENT" Then
-                    Me.List4.Items.Add(Temp11)
-                    Temp11 = Mid(Temp11, 13, Len(Temp11) - 12)
-                    Solvent = Temp11
+                ElseIf Mid(LineText, 1, 10) = "##$SOLVENT" Then
+                    Me.List4.Items.Add(LineText)
+                    LineText = Mid(LineText, 13, Len(LineText) - 12)
+                    Solvent = LineText
                     Me.List4.Items.Add("Solvent=" & Solvent)
-                ElseIf Mid(Temp11, 1, 6) = "##$SW=" Then
-                    Me.List4.Items.Add(Temp11)
-                    Temp11 = Mid(Temp11, 8, Len(Temp11) - 7)
-                    SW = Val(Temp11)
+                ElseIf Mid(LineText, 1, 6) = "##$SW=" Then
+                    Me.List4.Items.Add(LineText)
+                    LineText = Mid(LineText, 8, Len(LineText) - 7)
+                    SW = Val(LineText)
                     Me.List4.Items.Add("SW=" & SW)
-                ElseIf Mid(Temp11, 1, 7) = "##$SW_h" Then
-                    Me.List4.Items.Add(Temp11)
-                    Temp11 = Mid(Temp11, 10, Len(Temp11) - 9)
-                    SWh = Val(Temp11)
+                ElseIf Mid(LineText, 1, 7) = "##$SW_h" Then
+                    Me.List4.Items.Add(LineText)
+                    LineText = Mid(LineText, 10, Len(LineText) - 9)
+                    SWh = Val(LineText)
                     Me.List4.Items.Add("SWh=" & SWh)
-                ElseIf Mid(Temp11, 1, 5) = "##$TD" Then
-                    Me.List4.Items.Add(Temp11)
-                    Temp11 = Mid(Temp11, 8, Len(Temp11) - 7)
-                    TD = Val(Temp11)
+                ElseIf Mid(LineText, 1, 5) = "##$TD" Then
+                    Me.List4.Items.Add(LineText)
+                    LineText = Mid(LineText, 8, Len(LineText) - 7)
+                    TD = Val(LineText)
                     Me.List4.Items.Add("TD=" & TD)
                     ' Reading stops at the first line starting with ##$TD, so any key that comes
                     ' later in acqus is never read.
                     Exit Do
                 End If
-                Temp11 = ""
+                LineText = ""
             End If
         Loop
         FileClose(2)

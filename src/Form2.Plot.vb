@@ -16,10 +16,10 @@ Partial Public Class Form2
         Dim hFontAntes As Integer
         Dim S2 As Short
         Dim S1 As Integer
-        Dim Variavel As Integer
+        Dim YPixel As Integer
         Dim Valor As Double
         Dim X As Single
-        Dim strngg As String
+        Dim TickLabel As String
         Dim FaceName As String
 
         Dim br As RECT
@@ -38,35 +38,35 @@ Partial Public Class Form2
 
         ' Screen y grows downward, so larger values are drawn higher: BaseLine 200, Ygraf 10 and
         ' Ymultexp 5 give y = 150.
-        Variavel = HeightAd + BaseLine - Ygraf(NInic) * Ymultexp
+        YPixel = HeightAd + BaseLine - Ygraf(NInic) * Ymultexp
         ' LineTo draws from the current position, so the first point is set here at x = 0.
-        MoveToEx(HpDC, 0, Variavel, Pnt)
+        MoveToEx(HpDC, 0, YPixel, Pnt)
 
         If GrLine Or GrBigPointsLine Then
 
             For ContPont = NInic + 1 To NFin
-                Variavel = HeightAd + BaseLine - Ygraf(ContPont) * Ymultexp
+                YPixel = HeightAd + BaseLine - Ygraf(ContPont) * Ymultexp
                 S1 = (ContPont - NInic) * NMultexp
-                LineTo(HpDC, S1, Variavel)
+                LineTo(HpDC, S1, YPixel)
             Next ContPont
 
         ElseIf GrPoints Then
 
             For ContPont = NInic + 1 To NFin
-                Variavel = HeightAd + BaseLine - Ygraf(ContPont) * Ymultexp
+                YPixel = HeightAd + BaseLine - Ygraf(ContPont) * Ymultexp
                 S1 = (ContPont - NInic) * NMultexp
-                Call SetPixel(HpDC, S1, Variavel, ColorTranslator.ToOle(Color.Black))
+                Call SetPixel(HpDC, S1, YPixel, ColorTranslator.ToOle(Color.Black))
             Next ContPont
 
         ElseIf GrMediumPoints Then
             X = 2
             S1 = 0
-            Variavel = HeightAd + BaseLine - Ygraf(NInic) * Ymultexp
-            Call Ellipse(HpDC, S1 - X, Variavel - X, S1 + X, Variavel + X)
+            YPixel = HeightAd + BaseLine - Ygraf(NInic) * Ymultexp
+            Call Ellipse(HpDC, S1 - X, YPixel - X, S1 + X, YPixel + X)
             For ContPont = NInic + 1 To NFin
                 S1 = (ContPont - NInic) * NMultexp
-                Variavel = HeightAd + BaseLine - Ygraf(ContPont) * Ymultexp
-                Call Ellipse(HpDC, S1 - X, Variavel - X, S1 + X, Variavel + X)
+                YPixel = HeightAd + BaseLine - Ygraf(ContPont) * Ymultexp
+                Call Ellipse(HpDC, S1 - X, YPixel - X, S1 + X, YPixel + X)
             Next ContPont
 
         End If
@@ -77,12 +77,12 @@ Partial Public Class Form2
         If GrBigPoints Or GrBigPointsLine Then
             X = 3
             S1 = 0
-            Variavel = HeightAd + BaseLine - Ygraf(NInic) * Ymultexp
-            Call Ellipse(HpDC, S1 - X, Variavel - X, S1 + X, Variavel + X)
+            YPixel = HeightAd + BaseLine - Ygraf(NInic) * Ymultexp
+            Call Ellipse(HpDC, S1 - X, YPixel - X, S1 + X, YPixel + X)
             For ContPont = NInic + 1 To NFin
                 S1 = (ContPont - NInic) * NMultexp
-                Variavel = HeightAd + BaseLine - Ygraf(ContPont) * Ymultexp
-                Call Ellipse(HpDC, S1 - X, Variavel - X, S1 + X, Variavel + X)
+                YPixel = HeightAd + BaseLine - Ygraf(ContPont) * Ymultexp
+                Call Ellipse(HpDC, S1 - X, YPixel - X, S1 + X, YPixel + X)
             Next ContPont
 
         End If
@@ -131,19 +131,19 @@ Partial Public Class Form2
         YIgraf = HeightAd + BaseLine + 17
         MoveToEx(HpDC, Xgraf, XIgraf, Pnt)
         LineTo(HpDC, IXgraf, YIgraf)
-        strngg = CStr(FdeltaST)
-        S1 = Len(strngg)
+        TickLabel = CStr(FdeltaST)
+        S1 = Len(TickLabel)
         ' Shifts the label left by 2.5 pixels per character to roughly centre it on the tick.
-        TextOut(HpDC, IXgraf - S1 * 2.5, YIgraf, strngg, Len(strngg))
+        TextOut(HpDC, IXgraf - S1 * 2.5, YIgraf, TickLabel, Len(TickLabel))
 
         For ContPont = 1 To Int((XnmrHz(NInic) - XnmrHz(NFin)) / SFMeu)
             Xgraf = Round(((XnmrHz(NInic) / SFMeu - FdeltaST + ContPont) * XMult))
             IXgraf = Xgraf
             MoveToEx(HpDC, Xgraf, XIgraf, Pnt)
             LineTo(HpDC, IXgraf, YIgraf)
-            strngg = CStr(FdeltaST - ContPont)
-            S1 = Len(strngg)
-            TextOut(HpDC, IXgraf - S1 * 2.5, YIgraf, strngg, Len(strngg))
+            TickLabel = CStr(FdeltaST - ContPont)
+            S1 = Len(TickLabel)
+            TextOut(HpDC, IXgraf - S1 * 2.5, YIgraf, TickLabel, Len(TickLabel))
         Next ContPont
 
         ' After a For loop the counter is one past its end value, so S2 is the whole-unit tick

@@ -9,7 +9,7 @@ Module Module1
 	Public FilNam3 As String = My.Application.Info.DirectoryPath + "\SvClipMF.emf"
 	Public FilNamSF As String = My.Application.Info.DirectoryPath + "\SvClipMFSF.emf"
 
-	Public TituloEsp As String, PicCenterHz As Double, LeftMostHz As Double, RighMostHz As Double, Altura As Short, AltCasinha As Short, Pic1 As System.Drawing.Bitmap, HOrd(4) As Short, MultH As Double, MultV As Double, MultVExp As Double, Lmeio As Double, GauLorRatio As Double, SoAPI As Boolean, Nmax As Short, PeakSim() As PeakMaximum
+	Public TituloEsp As String, PicCenterHz As Double, LeftMostHz As Double, RightMostHz As Double, Altura As Short, AltCasinha As Short, Pic1 As System.Drawing.Bitmap, HOrd(4) As Short, MultH As Double, MultV As Double, MultVExp As Double, Lmeio As Double, GauLorRatio As Double, SoAPI As Boolean, Nmax As Short, PeakSim() As PeakMaximum
 	Public ShowLabelJ As Boolean, ShowSplitDiagram As Boolean, ShowLorGau As Boolean, ShowPeakLabels As Boolean, ShowExpSpec As Boolean, LabelJForced As Boolean, ReadWithAcqus As Boolean
 	Public OpenOpt As Short, NotOpen As Boolean '1-AllNew, Apenas os usados depois do algorítmo de achar as linhas.
 	Public DecSep As String, WrongDecSep As String 'separador de decimais do meio e deste invertido

@@ -61,7 +61,7 @@ Module Module2
         End If
         Dim LPHpPen, CorPen As Integer
         Dim OldPen As Integer
-        Dim PtForV3 As POINTAPI
+        Dim PrevPoint As POINTAPI
 
         ' DRAW BASE LINE
         CorPen = System.Drawing.ColorTranslator.ToWin32(Color.Black)
@@ -70,7 +70,7 @@ Module Module2
         OldPen = SelectObject(HpDC, LPHpPen)
 
         Dim Yloc As Single = (Form1.PictureBox1.Height - 20) + VertAdd
-        MoveToEx(HpDC, CInt(0 + HorzAdd), CInt(Yloc), PtForV3)
+        MoveToEx(HpDC, CInt(0 + HorzAdd), CInt(Yloc), PrevPoint)
         LineTo(HpDC, CInt(Form1.PictureBox1.Width + HorzAdd), CInt(Yloc))
 
         SelectObject(HpDC, OldPen)
@@ -86,30 +86,30 @@ Module Module2
     ''' </summary>
     Public Sub DesenhaChavesAPI(ByVal HpDC As IntPtr)
         Dim i As Short
-        Dim PtForV3 As POINTAPI
+        Dim PrevPoint As POINTAPI
 
         If ShowSplitDiagram = False Then Return
         Dim Xcentro, Xbarra, theX, Xlinha, Xdireito, Xesquerdo, Ylinha, Yapontap As Single
         Dim JJ, IMulti, k As Short
         Dim LPHpPen, CorPen As Integer
         Dim OldPen As Integer
-        Dim nomeHfont As String
+        Dim texto As String
         Dim LPHpFontname, LPHpOldFont As Integer
         Dim CorTexto As Integer
-        Dim epsi As Integer
+        Dim OldTextColor As Integer
         CorPen = System.Drawing.ColorTranslator.ToWin32(Color.Black)
         LPHpPen = CreatePen(PS_SOLID, 0, CorPen)
         OldPen = SelectObject(HpDC, LPHpPen)
 
-        nomeHfont = "API Drawing Mode"
+        texto = "API Drawing Mode"
         ' A negative height asks for a character height of 13 logical units rather than a cell
         ' height.
         LPHpFontname = CreateFont(-13, 0, 0, 0, 500, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
         LPHpOldFont = SelectObject(HpDC, LPHpFontname)
         CorTexto = System.Drawing.ColorTranslator.ToWin32(Color.Red)
-        ' epsi keeps the colour that was set before this routine, and that colour is restored at
-        ' the end.
-        epsi = SetTextColor(HpDC, CorTexto)
+        ' OldTextColor keeps the colour that was set before this routine, and that colour is
+        ' restored at the end.
+        OldTextColor = SetTextColor(HpDC, CorTexto)
         SetBkMode(HpDC, TRANSPARENT)
         '
         CorTexto = System.Drawing.ColorTranslator.ToWin32(Color.Black)
@@ -130,7 +130,7 @@ Module Module2
             theX = Xbarra - 8
             TextOut(HpDC, CInt(theX), CInt(3 + VertAdd), NameH(i), Len(NameH(i)))
             ' Desenha a barra de chemical shift
-            MoveToEx(HpDC, CInt(Xbarra), CInt(20 + VertAdd), PtForV3)
+            MoveToEx(HpDC, CInt(Xbarra), CInt(20 + VertAdd), PrevPoint)
             LineTo(HpDC, CInt(Xbarra), CInt(20 + VertAdd + Altura))
             ' Desenha o Acoplamento do proton i
             ' caso tenha algum.
@@ -141,9 +141,9 @@ Module Module2
                 Xdireito = Xbarra + (J(i, 1) / 2) * MultH
                 Yapontap = 20 + VertAdd + Altura + AltCasinha
                 ' aponta as casinhas
-                MoveToEx(HpDC, CInt(Xbarra), CInt(20 + VertAdd + Altura), PtForV3)
+                MoveToEx(HpDC, CInt(Xbarra), CInt(20 + VertAdd + Altura), PrevPoint)
                 LineTo(HpDC, CInt(Xesquerdo), CInt(Yapontap))
-                MoveToEx(HpDC, CInt(Xbarra), CInt(20 + VertAdd + Altura), PtForV3)
+                MoveToEx(HpDC, CInt(Xbarra), CInt(20 + VertAdd + Altura), PrevPoint)
                 LineTo(HpDC, CInt(Xdireito), CInt(Yapontap))
             End If
 
@@ -156,7 +156,7 @@ Module Module2
                     ' Desenha as barrinhas verticais que vão
                     ' compondo a multiplicidade dos chemical shifts
                     Ylinha = 20 + VertAdd + IMulti * (Altura + AltCasinha)
-                    MoveToEx(HpDC, CInt(Xlinha), CInt(Ylinha), PtForV3)
+                    MoveToEx(HpDC, CInt(Xlinha), CInt(Ylinha), PrevPoint)
                     LineTo(HpDC, CInt(Xlinha), CInt(Ylinha + Altura))
                     ' Desenha o Acoplamento do chemical shift
                     ' caso tenha algum.
@@ -165,9 +165,9 @@ Module Module2
                         Xdireito = Xlinha + (J(i, IMulti + 1) / 2) * MultH
                         Yapontap = Ylinha + Altura + AltCasinha
                         '  aponta as casinhas
-                        MoveToEx(HpDC, CInt(Xlinha), CInt(Ylinha + Altura), PtForV3)
+                        MoveToEx(HpDC, CInt(Xlinha), CInt(Ylinha + Altura), PrevPoint)
                         LineTo(HpDC, CInt(Xesquerdo), CInt(Yapontap))
-                        MoveToEx(HpDC, CInt(Xlinha), CInt(Ylinha + Altura), PtForV3)
+                        MoveToEx(HpDC, CInt(Xlinha), CInt(Ylinha + Altura), PrevPoint)
                         LineTo(HpDC, CInt(Xdireito), CInt(Yapontap))
                     End If
                 Next
@@ -177,7 +177,7 @@ Module Module2
         DeleteObject(LPHpPen)
         SelectObject(HpDC, LPHpOldFont)
         DeleteObject(LPHpFontname)
-        SetTextColor(HpDC, epsi)
+        SetTextColor(HpDC, OldTextColor)
         If ShowLabelJ Then LabelJAPI(HpDC)
     End Sub
     ''' <summary>
@@ -193,21 +193,21 @@ Module Module2
         Dim myGraphics As Graphics
         Dim LPHpPen, CorPen As Integer
         Dim OldPen As Integer
-        Dim nomeHfont As String
+        Dim texto As String
         Dim LPHpFont1Name, LPHpFont2Name, LPHpOldFont As Integer
         Dim CorTexto As Integer
-        Dim epsi As Integer
-        Dim PtForV3 As POINTAPI
+        Dim OldTextColor As Integer
+        Dim PrevPoint As POINTAPI
 
         CorPen = System.Drawing.ColorTranslator.ToWin32(Color.Black)
         LPHpPen = CreatePen(PS_SOLID, 0, CorPen)
         OldPen = SelectObject(HpDC, LPHpPen)
-        nomeHfont = "API Drawing Mode"
+        texto = "API Drawing Mode"
         LPHpFont1Name = CreateFont(-13, 0, 0, 0, 500, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
         LPHpFont2Name = CreateFont(-11, 0, 0, 0, 500, 0, 0, 0, 0, 0, 0, 0, 0, "Arial") 'cria uma nova fonte
         LPHpOldFont = SelectObject(HpDC, LPHpFont1Name)
         CorTexto = System.Drawing.ColorTranslator.ToWin32(Color.Red)
-        epsi = SetTextColor(HpDC, CorTexto)
+        OldTextColor = SetTextColor(HpDC, CorTexto)
         SetBkMode(HpDC, TRANSPARENT)
         CorTexto = System.Drawing.ColorTranslator.ToWin32(Color.Black)
         SetTextColor(HpDC, CorTexto)
@@ -234,7 +234,7 @@ Module Module2
             theX = Xbarra - 8
             TextOut(HpDC, CInt(theX), CInt(3 + VertAdd), NameH(i), Len(NameH(i)))
             ' Desenha a barra de chemical shift
-            MoveToEx(HpDC, CInt(Xbarra), CInt(20 + VertAdd), PtForV3)
+            MoveToEx(HpDC, CInt(Xbarra), CInt(20 + VertAdd), PrevPoint)
             LineTo(HpDC, CInt(Xbarra), CInt(20 + VertAdd + Altura))
             ' Desenha o Acoplamento do proton i
             ' caso tenha algum.
@@ -243,24 +243,24 @@ Module Module2
                 Xdireito = Xbarra + (J(i, 1) / 2) * MultH
                 Ydireito = 20 + VertAdd + Altura + AltCasinha
                 ' - Escreve o valor da constante de acoplamento
-                nomeHfont = "J1 = " & J(i, 1) & " Hz"
-                sJ = myGraphics.MeasureString(nomeHfont, FontSinal, sJrange)
-                sJpequeno = myGraphics.MeasureString(nomeHfont, FontJ, sJrange)
+                texto = "J1 = " & J(i, 1) & " Hz"
+                sJ = myGraphics.MeasureString(texto, FontSinal, sJrange)
+                sJpequeno = myGraphics.MeasureString(texto, FontJ, sJrange)
                 If HOrd(i) = 1 Then
-                    TextOut(HpDC, CInt(Xesquerdo - sJ.Width - 2), CInt(Ydireito), nomeHfont, Len(nomeHfont))
+                    TextOut(HpDC, CInt(Xesquerdo - sJ.Width - 2), CInt(Ydireito), texto, Len(texto))
                 ElseIf HOrd(i) = 4 Then
-                    TextOut(HpDC, CInt(Xdireito + 5), CInt(Ydireito), nomeHfont, Len(nomeHfont))
+                    TextOut(HpDC, CInt(Xdireito + 5), CInt(Ydireito), texto, Len(texto))
                 Else
-                    Dim oppHFont As Integer
+                    Dim PrevFont As Integer
                     'Chama fonte MenoresQue1
-                    oppHFont = SelectObject(HpDC, LPHpFont2Name)
+                    PrevFont = SelectObject(HpDC, LPHpFont2Name)
                     ' OPAQUE fills the text background so lines behind the centred label are
                     ' covered. It is switched back at once so other text stays transparent.
                     SetBkMode(HpDC, OPAQUE)
-                    TextOut(HpDC, CInt(Xbarra - (sJpequeno.Width / 2)), CInt(Ydireito + 3), nomeHfont, Len(nomeHfont))
+                    TextOut(HpDC, CInt(Xbarra - (sJpequeno.Width / 2)), CInt(Ydireito + 3), texto, Len(texto))
                     SetBkMode(HpDC, TRANSPARENT)
                     'volta fonte anterior
-                    SelectObject(HpDC, oppHFont)
+                    SelectObject(HpDC, PrevFont)
                 End If
             End If
             For IMulti = 1 To NJ(i)
@@ -281,23 +281,23 @@ Module Module2
                         ' once.
                         If k = 1 Then
                             'Caso seja a primeira Constante de acoplamento
-                            nomeHfont = "J" & IMulti + 1 & " = " & J(i, IMulti + 1) & " Hz"
-                            sJ = myGraphics.MeasureString(nomeHfont, FontSinal, sJrange)
-                            sJpequeno = myGraphics.MeasureString(nomeHfont, FontJ, sJrange)
+                            texto = "J" & IMulti + 1 & " = " & J(i, IMulti + 1) & " Hz"
+                            sJ = myGraphics.MeasureString(texto, FontSinal, sJrange)
+                            sJpequeno = myGraphics.MeasureString(texto, FontJ, sJrange)
                             If HOrd(i) = 1 Then
-                                TextOut(HpDC, CInt(Xesquerdo - sJ.Width - 2), CInt(Ydireito), nomeHfont, Len(nomeHfont))
+                                TextOut(HpDC, CInt(Xesquerdo - sJ.Width - 2), CInt(Ydireito), texto, Len(texto))
                             ElseIf (HOrd(i) <> 4) Then
                                 ' Centred labels go under the main bar, not under the first
                                 ' sub-line.
                                 Xlinha = Xbarra
-                                Dim oppHFont As Integer
+                                Dim PrevFont As Integer
                                 'Chama fonte MenoresQue1
-                                oppHFont = SelectObject(HpDC, LPHpFont2Name)
+                                PrevFont = SelectObject(HpDC, LPHpFont2Name)
                                 SetBkMode(HpDC, OPAQUE)
-                                TextOut(HpDC, CInt(Xlinha - (sJpequeno.Width / 2)), CInt(Ydireito + 3), nomeHfont, Len(nomeHfont))
+                                TextOut(HpDC, CInt(Xlinha - (sJpequeno.Width / 2)), CInt(Ydireito + 3), texto, Len(texto))
                                 SetBkMode(HpDC, TRANSPARENT)
                                 'volta fonte anterior
-                                SelectObject(HpDC, oppHFont)
+                                SelectObject(HpDC, PrevFont)
                             End If
                         End If
                     End If
@@ -307,8 +307,8 @@ Module Module2
                 If IMulti < NJ(i) Then
                     If HOrd(i) = 4 Then
                         'Escreve à direita do desdobramento
-                        nomeHfont = "J" & IMulti + 1 & " = " & J(i, IMulti + 1) & " Hz"
-                        TextOut(HpDC, CInt(Xdireito + 5), CInt(Ydireito), nomeHfont, Len(nomeHfont))
+                        texto = "J" & IMulti + 1 & " = " & J(i, IMulti + 1) & " Hz"
+                        TextOut(HpDC, CInt(Xdireito + 5), CInt(Ydireito), texto, Len(texto))
                     End If
                 End If
             Next IMulti
@@ -318,7 +318,7 @@ Module Module2
         SelectObject(HpDC, LPHpOldFont)
         DeleteObject(LPHpFont1Name)
         DeleteObject(LPHpFont2Name)
-        SetTextColor(HpDC, epsi)
+        SetTextColor(HpDC, OldTextColor)
         myGraphics.Dispose() : FontSinal.Dispose() : FontJ.Dispose()
 
     End Sub
@@ -331,7 +331,7 @@ Module Module2
         Dim Xcentro, Xesquerdo, Yesquerdo, Ydireito, Xanterior, Yanterior As Single
         Dim LPHpPen, CorPen As Integer
         Dim OldPen As Integer
-        Dim PtForV3 As POINTAPI
+        Dim PrevPoint As POINTAPI
 
         CorPen = System.Drawing.ColorTranslator.ToWin32(Color.Black)
         LPHpPen = CreatePen(PS_SOLID, 0, CorPen)
@@ -352,7 +352,7 @@ Module Module2
                     Ydireito = Yanterior - (MultV * LGeral(i).Intens)
                 End If
                 Xanterior = Xesquerdo : Yanterior = Ydireito
-                MoveToEx(HpDC, CInt(Xesquerdo), CInt(Yesquerdo), PtForV3)
+                MoveToEx(HpDC, CInt(Xesquerdo), CInt(Yesquerdo), PrevPoint)
                 LineTo(HpDC, CInt(Xesquerdo), CInt(Ydireito))
             Next
         End If
@@ -367,7 +367,7 @@ Module Module2
     ''' </summary>
     Public Sub DesenhaGauLorAPI(ByVal HpDC As IntPtr)
         Dim i As Short
-        Dim PtForV3 As POINTAPI
+        Dim PrevPoint As POINTAPI
 
         If ShowLorGau = False Then Return
 
@@ -375,10 +375,10 @@ Module Module2
         Dim Xesquerdo, Xdireito, Yapontap, Yesquerdo As Single
         Dim LPHpPen, CorPen As Integer
         Dim OldPen As Integer
-        Dim nomeHfont As String
+        Dim texto As String
         Dim LPHpFontname, LPHpFont2name, LPHpOldFont As Integer
         Dim CorTexto As Integer
-        Dim epsi As Integer
+        Dim OldTextColor As Integer
 
 
         ' DRAW GAUSSIAN BARS
@@ -389,7 +389,7 @@ Module Module2
         LPHpFontname = CreateFont(-13, 0, 900, 900, 500, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
         LPHpOldFont = SelectObject(HpDC, LPHpFontname)
         CorTexto = System.Drawing.ColorTranslator.ToWin32(Color.Red)
-        epsi = SetTextColor(HpDC, CorTexto)
+        OldTextColor = SetTextColor(HpDC, CorTexto)
         '
         Xcentro = CShort((Form1.PictureBox1.Width + 1) / 2 + HorzAdd)
         Yapontap = (Form1.PictureBox1.Height - 20) - (MultV * Ygaulor(1)) + VertAdd
@@ -398,19 +398,19 @@ Module Module2
         For i = 2 To 1001
             Yesquerdo = (Form1.PictureBox1.Height - 20) - (MultV * Ygaulor(i)) + VertAdd
             Xesquerdo = Xdireito - 1
-            MoveToEx(HpDC, CInt(Xdireito), CInt(Yapontap), PtForV3)
+            MoveToEx(HpDC, CInt(Xdireito), CInt(Yapontap), PrevPoint)
             LineTo(HpDC, CInt(Xesquerdo), CInt(Yesquerdo))
             Xdireito = Xesquerdo : Yapontap = Yesquerdo
         Next i
-        nomeHfont = "Simulated Spectrum"
+        texto = "Simulated Spectrum"
         LPHpFont2name = CreateFont(-12, 0, 0, 0, 800, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
         SelectObject(HpDC, LPHpFont2name)
-        TextOut(HpDC, CInt(20 + HorzAdd), CInt(0 + VertAdd), nomeHfont, Len(nomeHfont))
+        TextOut(HpDC, CInt(20 + HorzAdd), CInt(0 + VertAdd), texto, Len(texto))
         ' The rotated font is reselected because the peak labels below use it.
         SelectObject(HpDC, LPHpFontname)
 
         Xdireito = 30 + HorzAdd : Yapontap = 22 + VertAdd : Xesquerdo = 125 + HorzAdd : Yesquerdo = 22 + VertAdd
-        MoveToEx(HpDC, CInt(Xdireito), CInt(Yapontap), PtForV3)
+        MoveToEx(HpDC, CInt(Xdireito), CInt(Yapontap), PrevPoint)
         LineTo(HpDC, CInt(Xesquerdo), CInt(Yesquerdo))
 
         ' Jumping to ed1 still runs the cleanup. Any new exit from this routine must also pass
@@ -425,20 +425,20 @@ Module Module2
             Yapontap = (Form1.PictureBox1.Height - 20) - (MultV * PeakSim(i).Y) - 5 + VertAdd
             Yesquerdo = Yapontap - 10
 
-            MoveToEx(HpDC, CInt(Xdireito), CInt(Yapontap), PtForV3)
+            MoveToEx(HpDC, CInt(Xdireito), CInt(Yapontap), PrevPoint)
             LineTo(HpDC, CInt(Xesquerdo), CInt(Yesquerdo))
-            nomeHfont = CStr(Math.Round(PeakSim(i).Freq, 1))
+            texto = CStr(Math.Round(PeakSim(i).Freq, 1))
             If Not ExpEspLido Then
-                TextOut(HpDC, CInt(Xesquerdo - 7), CInt(Yesquerdo - 7), nomeHfont, Len(nomeHfont))
+                TextOut(HpDC, CInt(Xesquerdo - 7), CInt(Yesquerdo - 7), texto, Len(texto))
             Else
-                TextOut(HpDC, CInt(Xesquerdo - 14), CInt(Yesquerdo - 7), nomeHfont, Len(nomeHfont))
+                TextOut(HpDC, CInt(Xesquerdo - 14), CInt(Yesquerdo - 7), texto, Len(texto))
             End If
         Next
 ed1:
         SelectObject(HpDC, OldPen)
         DeleteObject(LPHpPen)
 
-        SetTextColor(HpDC, epsi)
+        SetTextColor(HpDC, OldTextColor)
 
         ' The original font is selected back before either created font is deleted. A font still
         ' selected in a DC should not be deleted.
@@ -478,16 +478,16 @@ ed1:
         LPHpFontname = CreateFont(-12, 0, 0, 0, 800, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
         LPHpOldFont = SelectObject(HpDC, LPHpFontname)
         Dim CorTexto As Integer
-        Dim epsi As Integer
+        Dim OldTextColor As Integer
         CorTexto = System.Drawing.ColorTranslator.ToWin32(Color.Blue)
-        epsi = SetTextColor(HpDC, CorTexto)
+        OldTextColor = SetTextColor(HpDC, CorTexto)
         ' Print the string
         TextOut(HpDC, CInt(Xesq - 20), CInt(0 + VertAdd), textloc, Len(textloc))
         SelectObject(HpDC, LPHpOldPen)
         DeleteObject(LPHpPen)
         SelectObject(HpDC, LPHpOldFont)
         DeleteObject(LPHpFontname)
-        SetTextColor(HpDC, epsi)
+        SetTextColor(HpDC, OldTextColor)
     End Sub
     ''' <summary>
     ''' Marks each experimental maximum with a tick and its position in Hz. Each call appends to
@@ -512,22 +512,22 @@ ed1:
         LPHpFontname = CreateFont(-13, 0, -900, -900, 800, 0, -1, 0, 0, 0, 0, 0, 0, "Arial")
         LPHpOldFont = SelectObject(HpDC, LPHpFontname)
         Dim CorTexto As Integer
-        Dim epsi As Integer
+        Dim OldTextColor As Integer
         CorTexto = System.Drawing.ColorTranslator.ToWin32(Color.Blue)
-        epsi = SetTextColor(HpDC, CorTexto)
+        OldTextColor = SetTextColor(HpDC, CorTexto)
         Dim LPHpPen, LPHpOldPen As Integer
         LPHpPen = CreatePen(PS_SOLID, 0, System.Drawing.ColorTranslator.ToWin32(Color.Blue))
         LPHpOldPen = SelectObject(HpDC, LPHpPen)
         Xcenter = CShort((Form1.PictureBox1.Width + 1) / 2 + HorzAdd)
 
         Dim strMaxPos As String
-        Dim PtForV3 As POINTAPI
+        Dim PrevPoint As POINTAPI
         For i = 1 To NMaxExpLoc
             Form1.ListBox1.Items.Add(Xexp(maxexpNum(i)))
             Xmaior = MultH * (PicCenterHz - Xexp(maxexpNum(i))) + Xcenter
             Ymaior = (Form1.PictureBox1.Height - 20) - (MultVExp * Yloc(maxexpNum(i) - NXYInic)) - 10 + VertAdd
 
-            MoveToEx(HpDC, CInt(Xmaior), CInt(Ymaior), PtForV3)
+            MoveToEx(HpDC, CInt(Xmaior), CInt(Ymaior), PrevPoint)
             LineTo(HpDC, CInt(Xmaior), CInt(Ymaior - 10))
             strMaxPos = CStr(Math.Round(Xexp(maxexpNum(i)), 1))
             ' The vertical StringFormat makes the measured height the length of the rotated label,
@@ -542,7 +542,7 @@ ed1:
 
         SelectObject(HpDC, LPHpOldPen)
         DeleteObject(LPHpPen)
-        SetTextColor(HpDC, epsi)
+        SetTextColor(HpDC, OldTextColor)
 
         SelectObject(HpDC, LPHpOldFont)
         DeleteObject(LPHpFontname)
@@ -582,14 +582,14 @@ ed1:
         ' Draw box around Gauss-Lor graph
         Dim LPHpPen, CorPen As Integer
         Dim OldPen As Integer
-        Dim PtForV4 As POINTAPI
+        Dim PrevPoint As POINTAPI
         Dim X1, X2, Y1, Y2 As Single
         CorPen = System.Drawing.ColorTranslator.ToWin32(Color.Blue)
         LPHpPen = CreatePen(PS_SOLID, 0, CorPen)
         OldPen = SelectObject(HpDC, LPHpPen)
         ' Draws lines across picturebox which will serve as permanent boundries.
         X1 = 0 : Y1 = 0
-        MoveToEx(HpDC, CInt(X1), CInt(Y1), PtForV4)
+        MoveToEx(HpDC, CInt(X1), CInt(Y1), PrevPoint)
         X2 = Form1.PictureBox1.Width
         Y2 = 0
         LineTo(HpDC, CInt(X2), CInt(Y2))
@@ -603,25 +603,25 @@ ed1:
 
         ' Draw lines around the picture
         X1 = Form1.PictureBox1.Width + 1 : Y1 = 1
-        MoveToEx(HpDC, CInt(X1), CInt(Y1), PtForV4)
+        MoveToEx(HpDC, CInt(X1), CInt(Y1), PrevPoint)
         X2 = X1 : Y2 = Form1.PictureBox1.Height + 28 + 25
         LineTo(HpDC, CInt(X2), CInt(Y2))
         LineTo(HpDC, 1, CInt(Y2))
 
         X1 = Form1.PictureBox1.Width + 2 : Y1 = 2
-        MoveToEx(HpDC, CInt(X1), CInt(Y1), PtForV4)
+        MoveToEx(HpDC, CInt(X1), CInt(Y1), PrevPoint)
         X2 = X1 : Y2 = Form1.PictureBox1.Height + 29 + 25
         LineTo(HpDC, CInt(X2), CInt(Y2))
         LineTo(HpDC, 2, CInt(Y2))
 
         X1 = Form1.PictureBox1.Width + 3 : Y1 = 3
-        MoveToEx(HpDC, CInt(X1), CInt(Y1), PtForV4)
+        MoveToEx(HpDC, CInt(X1), CInt(Y1), PrevPoint)
         X2 = Form1.PictureBox1.Width + 3 : Y2 = Form1.PictureBox1.Height + 30 + 25
         LineTo(HpDC, CInt(X2), CInt(Y2))
         LineTo(HpDC, 3, CInt(Y2))
         ' This line closes the 26 px header band that the copy offset leaves free.
         X1 = 0 : Y1 = 25
-        MoveToEx(HpDC, CInt(X1), CInt(Y1), PtForV4)
+        MoveToEx(HpDC, CInt(X1), CInt(Y1), PrevPoint)
         LineTo(HpDC, CInt(Form1.PictureBox1.Width), CInt(Y1))
         SelectObject(HpDC, OldPen)
         DeleteObject(LPHpPen)
@@ -634,22 +634,22 @@ ed1:
         Dim XScaling, YScaling As Single
         Dim pRet As Integer
         Dim DC_Screen As Integer = GetDC(IntPtr.Zero)
-        Dim LogPixPolgX, LogPixPolgY, LogPixPcmX, LogPixPcmY As Integer
-        Dim TmWidthP, TmHeightP As Integer
+        Dim HorzRes, VertRes, HorzSize, VertSize As Integer
+        Dim LogPixelsX, LogPixelsY As Integer
 
-        LogPixPolgX = GetDeviceCaps(DC_Screen, 8)        ' HORZRES
-        LogPixPolgY = GetDeviceCaps(DC_Screen, 10)       ' VERTRES
-        LogPixPcmX = GetDeviceCaps(DC_Screen, 4)         ' HORZSIZE
-        LogPixPcmY = GetDeviceCaps(DC_Screen, 6)         ' VERTSIZE
-        TmWidthP = GetDeviceCaps(DC_Screen, 88) ' LOGPIXELSX
-        TmHeightP = GetDeviceCaps(DC_Screen, 90) ' LOGPIXELSY
+        HorzRes = GetDeviceCaps(DC_Screen, 8)        ' HORZRES
+        VertRes = GetDeviceCaps(DC_Screen, 10)       ' VERTRES
+        HorzSize = GetDeviceCaps(DC_Screen, 4)         ' HORZSIZE
+        VertSize = GetDeviceCaps(DC_Screen, 6)         ' VERTSIZE
+        LogPixelsX = GetDeviceCaps(DC_Screen, 88) ' LOGPIXELSX
+        LogPixelsY = GetDeviceCaps(DC_Screen, 90) ' LOGPIXELSY
 
         ' Calculate X & Y Scaling Factor of Metafile
-        XScaling = (Form1.PictureBox1.ClientRectangle.Width + 3) / TmWidthP
+        XScaling = (Form1.PictureBox1.ClientRectangle.Width + 3) / LogPixelsX
         ' The metafile frame is the client width plus 3 by the client height plus 55, matching the
         ' outermost shadow line MolduraAPI draws at Width + 3 and Height + 30 + 25. Change both
         ' places together.
-        YScaling = (Form1.PictureBox1.ClientRectangle.Height + 30 + 25) / TmHeightP
+        YScaling = (Form1.PictureBox1.ClientRectangle.Height + 30 + 25) / LogPixelsY
 
         ' Create the Metafile
         Dim Buffer_Rect As RECT
@@ -664,9 +664,9 @@ ed1:
             ' Set metafile draw mapping mode
             SetMapMode(pRet, 8)
             ' Set metafile windows scaling factors
-            SetWindowExtEx(pRet, XScaling * TmWidthP, YScaling * TmHeightP, Nothing)
+            SetWindowExtEx(pRet, XScaling * LogPixelsX, YScaling * LogPixelsY, Nothing)
             ' Set metafile viewport scaling factors
-            SetViewportExtEx(pRet, CInt(XScaling * 25.4 * LogPixPolgX / LogPixPcmX), CInt(YScaling * 25.4 * LogPixPolgY / LogPixPcmY), Nothing)
+            SetViewportExtEx(pRet, CInt(XScaling * 25.4 * HorzRes / HorzSize), CInt(YScaling * 25.4 * VertRes / VertSize), Nothing)
             ' Draw on to the metafile
             Copiando = True
             ' Call order is paint order: later routines draw over earlier ones, and the frame goes
