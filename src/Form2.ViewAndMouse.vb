@@ -800,7 +800,6 @@ Partial Public Class Form2
 
         ' Add any initialization after the InitializeComponent() call.
         SetStyle(ControlStyles.SupportsTransparentBackColor, True)
-        SetStyle(ControlStyles.SupportsTransparentBackColor, True)
 
     End Sub
 
